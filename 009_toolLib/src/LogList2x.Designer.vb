@@ -1,0 +1,91 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class LogList2x
+    Inherits System.Windows.Forms.Form
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.L_titel = New System.Windows.Forms.Label
+        Me.B_ok = New System.Windows.Forms.Label
+        Me.L_list = New System.Windows.Forms.ListView
+        Me.SuspendLayout()
+        '
+        'L_titel
+        '
+        Me.L_titel.BackColor = System.Drawing.Color.Transparent
+        Me.L_titel.Font = New System.Drawing.Font("Arial", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.L_titel.ForeColor = System.Drawing.Color.LightGray
+        Me.L_titel.Location = New System.Drawing.Point(6, 6)
+        Me.L_titel.Name = "L_titel"
+        Me.L_titel.Size = New System.Drawing.Size(928, 32)
+        Me.L_titel.TabIndex = 2
+        Me.L_titel.Text = "< titel >"
+        Me.L_titel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'B_ok
+        '
+        Me.B_ok.BackColor = System.Drawing.Color.Transparent
+        Me.B_ok.Font = New System.Drawing.Font("Arial", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.B_ok.ForeColor = System.Drawing.Color.White
+        Me.B_ok.Image = My.Resources.Resources.Knapp120x44_std
+        Me.B_ok.Location = New System.Drawing.Point(800, 668)
+        Me.B_ok.Margin = New System.Windows.Forms.Padding(0)
+        Me.B_ok.Name = "B_ok"
+        Me.B_ok.Size = New System.Drawing.Size(120, 44)
+        Me.B_ok.TabIndex = 4
+        Me.B_ok.Text = "Ok"
+        Me.B_ok.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'L_list
+        '
+        Me.L_list.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.L_list.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.L_list.Location = New System.Drawing.Point(20, 50)
+        Me.L_list.Name = "L_list"
+        Me.L_list.Size = New System.Drawing.Size(900, 600)
+        Me.L_list.TabIndex = 6
+        Me.L_list.UseCompatibleStateImageBehavior = False
+        Me.L_list.View = System.Windows.Forms.View.Details
+        '
+        'LogList2x
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.BackgroundImage = My.Resources.Resources.Bak_listbox_big
+        Me.ClientSize = New System.Drawing.Size(940, 716)
+        Me.Controls.Add(Me.L_list)
+        Me.Controls.Add(Me.B_ok)
+        Me.Controls.Add(Me.L_titel)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "LogList2x"
+        Me.Opacity = 0.95
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "LogList2x"
+        Me.TopMost = True
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents L_titel As System.Windows.Forms.Label
+    Friend WithEvents B_ok As System.Windows.Forms.Label
+    Friend WithEvents L_list As System.Windows.Forms.ListView
+End Class
