@@ -19,7 +19,7 @@ Public Class log
             ' appPath must end with a path separator and the Logs folder must already exist; True
             ' appends to an existing file.
             filOut = New System.IO.StreamWriter(appPath & "Logs\" & logFile, True)
-            WriteEntry("Sys", "- - - - - SESSION START - - - -")
+            log("Sys", "- - - - - SESSION START - - - -")
         Catch ex As Exception
             Throw New Exception("|x| Log: Error opening logfile (e1001)" & vbNewLine & "- " & ex.Message)
         End Try
@@ -37,7 +37,7 @@ Public Class log
     ''' <param name="component">Sending component</param>
     ''' <param name="text">String to send</param>
     ''' <remarks></remarks>
-    Public Sub WriteEntry(ByVal component As String, ByVal text As String)
+    Public Sub log(ByVal component As String, ByVal text As String)
         Try
             ' Writes three tab-separated fields, which getLog splits back apart. A tab inside text
             ' yields extra fields.
@@ -76,7 +76,7 @@ Public Class log
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub close()
-        WriteEntry("Sys", "- - - - - SESSION END - - - - -")
+        log("Sys", "- - - - - SESSION END - - - - -")
         filOut.Flush()
         filOut.Close()
         ' Any later WriteEntry or getLog call fails.

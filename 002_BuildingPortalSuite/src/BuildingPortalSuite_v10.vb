@@ -79,12 +79,12 @@ Public Partial Class BuildingPortalSuite
     Private Sub HomeSuite_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Mappstruktur
         appPath = Windows.Forms.Application.ExecutablePath
-        ' Keeps the folder with its trailing backslash. "C:\Apps\BPS\BPS.exe" becomes
-        ' "C:\Apps\BPS\".
-        appPath = appPath.Substring(0, appPath.LastIndexOf("\") + 1)
+        ' Keeps the folder with its trailing separator. "C:\Apps\BPS\BPS.exe" becomes
+        ' "C:\Apps\BPS\", and "/opt/BPS/BPS.exe" becomes "/opt/BPS/".
+        appPath = appPath.Substring(0, appPath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
         ' Takes the drive root from the program path. A program on D: keeps its data under
-        ' "D:\ProgramData\...".
-        dataPath = appPath.Substring(0, appPath.IndexOf("\") + 1) & "ProgramData\PeldeLor\BuildingPortalSuite\"
+        ' "D:\ProgramData\...", and one under Mono under "/ProgramData/...".
+        dataPath = appPath.Substring(0, appPath.IndexOf(IO.Path.DirectorySeparatorChar) + 1) & "ProgramData\PeldeLor\BuildingPortalSuite\"
 
         'Kontrollera datafiler
         If checkFiles() = False Then
