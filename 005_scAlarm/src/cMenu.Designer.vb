@@ -78,8 +78,8 @@ Partial Class cMenu
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents M_show As System.Windows.Forms.Label
-    Friend WithEvents M_export As System.Windows.Forms.Label
-    Friend WithEvents M_delete As System.Windows.Forms.Label
+    Public WithEvents M_show As System.Windows.Forms.Label
+    Public WithEvents M_export As System.Windows.Forms.Label
+    Public WithEvents M_delete As System.Windows.Forms.Label
 
 End Class

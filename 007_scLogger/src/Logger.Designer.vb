@@ -23,7 +23,7 @@ Partial Class Logger
         Me.L_listTitel = New System.Windows.Forms.Label()
         Me.L_list = New System.Windows.Forms.Label()
         Me.SaveFilePath = New System.Windows.Forms.SaveFileDialog()
-        Me.P_menu = New scLogger.cMenu()
+        Me.P_menu = New scAlarm.cMenu()
         Me.SuspendLayout()
         '
         'L_listTitel
@@ -81,5 +81,5 @@ Partial Class Logger
     Friend WithEvents L_listTitel As System.Windows.Forms.Label
     Friend WithEvents L_list As System.Windows.Forms.Label
     Friend WithEvents SaveFilePath As System.Windows.Forms.SaveFileDialog
-    Friend WithEvents P_menu As scLogger.cMenu
+    Friend WithEvents P_menu As scAlarm.cMenu
 End Class

@@ -69,7 +69,7 @@ Public Class LoggerInfo
         Dim BPSCode As String = ""
         Try
             ' A missing key leaves regKey Nothing, so the Catch returns "".
-            regKey = reg.OpenSubKey("S-1-5-18\Software\Fjellstad Systems\FenroLix\BuildingPortalSuite\sc" & compName, False)
+            regKey = reg.OpenSubKey("S-1-5-18\Software\GalriMex\FenroLix\BuildingPortalSuite\sc" & compName, False)
             BPSCode = regKey.GetValue("Suffix")
             regKey.Close()
             regKey = Nothing
@@ -86,7 +86,7 @@ Public Class LoggerInfo
         Dim regKey As Microsoft.Win32.RegistryKey
         Dim ver As String
         Try
-            regKey = reg.OpenSubKey("S-1-5-18\Software\Fjellstad Systems\FenroLix\BuildingPortalSuite", False)
+            regKey = reg.OpenSubKey("S-1-5-18\Software\GalriMex\FenroLix\BuildingPortalSuite", False)
             ver = regKey.GetValue("LicApp")
             regKey.Close()
             regKey = Nothing

@@ -33,7 +33,7 @@ Partial Class Meter
         Me.L_powerValue = New System.Windows.Forms.Label()
         Me.P_fault = New System.Windows.Forms.PictureBox()
         Me.SaveFilePath = New System.Windows.Forms.SaveFileDialog()
-        Me.P_menu = New scMeter.cMenu()
+        Me.P_menu = New scAlarm.cMenu()
         Me.L_barMin = New System.Windows.Forms.Label()
         Me.L_barMax = New System.Windows.Forms.Label()
         Me.L_bar = New System.Windows.Forms.Label()
@@ -255,7 +255,7 @@ Partial Class Meter
     Friend WithEvents L_powerTime As System.Windows.Forms.Label
     Friend WithEvents L_powerValue As System.Windows.Forms.Label
     Friend WithEvents P_fault As System.Windows.Forms.PictureBox
-    Friend WithEvents P_menu As scMeter.cMenu
+    Friend WithEvents P_menu As scAlarm.cMenu
     Friend WithEvents SaveFilePath As System.Windows.Forms.SaveFileDialog
     Friend WithEvents L_barMin As System.Windows.Forms.Label
     Friend WithEvents L_barMax As System.Windows.Forms.Label

@@ -71,7 +71,7 @@ Public Class MeterInfo
         Try
             ' A missing key makes OpenSubKey return Nothing, so GetValue throws and the Catch
             ' returns "".
-            regKey2 = regKey.OpenSubKey("S-1-5-18\Software\Torvozo Byran\FenroLix\BuildingPortalSuite\sc" & compName, False)
+            regKey2 = regKey.OpenSubKey("S-1-5-18\Software\GalriMex\FenroLix\BuildingPortalSuite\sc" & compName, False)
             licPak = CStr(regKey2.GetValue("Suffix"))
             regKey2.Close()
             regKey2 = Nothing
@@ -86,7 +86,7 @@ Public Class MeterInfo
         Dim licPak As String
         regKey = Microsoft.Win32.Registry.Users
         Try
-            regKey2 = regKey.OpenSubKey("S-1-5-18\Software\Torvozo Byran\FenroLix\BuildingPortalSuite", False)
+            regKey2 = regKey.OpenSubKey("S-1-5-18\Software\GalriMex\FenroLix\BuildingPortalSuite", False)
             licPak = CStr(regKey2.GetValue("LicApp"))
             regKey2.Close()
             regKey2 = Nothing
