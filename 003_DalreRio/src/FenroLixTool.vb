@@ -73,7 +73,7 @@ Public Class FenroLixTool
         Try
             bpsArr = New ArrayList
             Dim path As String = appPath.Substring(0, appPath.Length - 2)
-            path = path.Substring(0, path.LastIndexOf("\")) + "\BuildingPortalSuite\"
+            path = path.Substring(0, path.LastIndexOf(IO.Path.DirectorySeparatorChar)) + IO.Path.DirectorySeparatorChar + "BuildingPortalSuite" + IO.Path.DirectorySeparatorChar
             Dim di As DirectoryInfo = New DirectoryInfo(path)
             For Each file As FileInfo In di.GetFiles("sc*")
                 Dim Code As String
@@ -178,8 +178,7 @@ Public Class FenroLixTool
     '' Check license
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     Private Sub checkLic(ByVal cpuId As String, ByVal nyckel As String, ByVal prod As String, ByVal namn As String)
-        Dim d As String = evalLic(cpuId, nyckel, prod)
-        If d = namn Then
+        If licValid(cpuId, nyckel, prod, namn) Then
             L_licStatus.Text = "Your application has a valid activated license!"
             P_licStatus.Visible = False
         Else
@@ -187,6 +186,18 @@ Public Class FenroLixTool
             P_licStatus.Visible = True
         End If
     End Sub
+
+    ''' <summary>
+    ''' A request code that cannot be evaluated (under Mono there is no WMI serial, so the code is
+    ''' empty) makes the evaluation throw; that is no valid licence.
+    ''' </summary>
+    Private Function licValid(ByVal cpuId As String, ByVal nyckel As String, ByVal prod As String, ByVal namn As String) As Boolean
+        Try
+            Return evalLic(cpuId, nyckel, prod) = namn
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
 
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     '' Evaluate license
@@ -404,7 +415,7 @@ Public Class FenroLixTool
     '' Activate license by pasting
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     Private Sub B_activatePaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_activatePaste.Click
-        If evalLic(T_code.Text, T_licenseKey.Text, product) = T_user.Text Then
+        If licValid(T_code.Text, T_licenseKey.Text, product, T_user.Text) Then
             setRegistry(T_user.Text, T_licenseKey.Text, progFam)
             L_licStatus.Text = "Your application has a valid activated license!"
             P_licStatus.Visible = False

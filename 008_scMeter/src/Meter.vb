@@ -137,7 +137,7 @@ Public Class Meter
             Case 1
                 Me.BackgroundImage = My.Resources.Bak_Meter_small
                 L_meterTitel.Font = FontTitel1x
-                If meterSets(currentIndex).fault = "1" Then
+                If currentIndex > -1 AndAlso meterSets(currentIndex).fault = "1" Then
                     P_fault.Image = My.Resources.Icon_indError_small
                 Else
                     P_fault.Image = My.Resources.Icon_indOk_small
@@ -158,7 +158,7 @@ Public Class Meter
             Case 2
                 Me.BackgroundImage = My.Resources.Bak_Meter_big
                 L_meterTitel.Font = FontTitel2x
-                If meterSets(currentIndex).fault = "1" Then
+                If currentIndex > -1 AndAlso meterSets(currentIndex).fault = "1" Then
                     P_fault.Image = My.Resources.Icon_indError_big
                 Else
                     P_fault.Image = My.Resources.Icon_indOk_big
@@ -191,7 +191,8 @@ Public Class Meter
         L_currentMeter.SetBounds(288 * zoom, 20 * zoom, 50 * zoom, 25 * zoom)
         L_barMin.SetBounds(36 * zoom, 155 * zoom, 100 * zoom, 15 * zoom)
         L_barMax.SetBounds(260 * zoom, 155 * zoom, 100 * zoom, 15 * zoom)
-        L_bar.SetBounds(41 * zoom, 171 * zoom, meterSets(currentIndex).barValue * zoom, 13 * zoom)
+        ' With no meter loaded (currentIndex -1) there is no bar value to size the bar by.
+        If currentIndex > -1 Then L_bar.SetBounds(41 * zoom, 171 * zoom, meterSets(currentIndex).barValue * zoom, 13 * zoom)
         B_prev.SetBounds(266 * zoom, 22 * zoom, 22 * zoom, 22 * zoom)
         B_next.SetBounds(338 * zoom, 22 * zoom, 22 * zoom, 22 * zoom)
         Me.SetBounds(0, 0, 382 * zoom, 215 * zoom)
