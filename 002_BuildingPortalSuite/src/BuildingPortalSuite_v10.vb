@@ -91,6 +91,8 @@ Public Partial Class BuildingPortalSuite
             ' The log is not created yet, so this failure can only be reported in a box.
             info("Error initialising", "Error linking to data")
             Me.Close()
+            ' Nothing below can run without the data and log folders.
+            Exit Sub
         End If
 
         'Starta LOG

@@ -1,0 +1,175 @@
+Imports System.Reflection
+Imports System.Runtime.InteropServices
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What the tests share: the program folder they run from, the data folder, the licence values an
+''' installer and the licence page write, and ways to reach into the real forms and dialogs.
+''' </summary>
+Public Module TestKit
+    <DllImport("__Internal")>
+    Private Function mono_runtime_set_main_args(ByVal argc As Integer, ByVal argv() As String) As Integer
+    End Function
+
+    Public ReadOnly Folder As String = IO.Path.GetDirectoryName(GetType(TestKit).Assembly.Location) & "/"
+    Public Const DataPath As String = "/ProgramData/PeldeLor/BuildingPortalSuite/"
+    Private Const LicPath As String = "S-1-5-18\Software\GalriMex\FenroLix\BuildingPortalSuite"
+
+    Sub New()
+        ' The KNX stand-in's port, away from a running program's.
+        Environment.SetEnvironmentVariable("BPS_KNX_PORT", "47011")
+    End Sub
+
+    ''' <summary>
+    ''' Makes the process look started from the program folder's exe, which is where
+    ''' Application.ExecutablePath, and so the program, looks for its files.
+    ''' </summary>
+    Public Sub StartedAs(ByVal exe As String)
+        mono_runtime_set_main_args(1, {Folder & exe})
+    End Sub
+
+    ''' <summary>
+    ''' The values the licence page writes: LicApp with each component's prefix and suffix, and each
+    ''' plug-in's Suffix. Letter A gives 5 objects, B 10.
+    ''' </summary>
+    Public Sub Licence(ByVal letter As String)
+        NoLicence()
+        Dim app As String = "bpsk10"
+        For Each c As String In {"Alarm", "Controller", "Logger", "Meter"}
+            app &= c.Substring(0, 1) & "0" & letter
+            Dim k As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.Users.CreateSubKey(LicPath & "\sc" & c)
+            k.SetValue("Suffix", "0" & letter)
+            k.Close()
+        Next
+        Installed(app)
+    End Sub
+
+    ''' <summary>
+    ''' The installed product, as the installer writes it.
+    ''' </summary>
+    Public Sub Installed(ByVal licApp As String)
+        Dim k As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.Users.CreateSubKey(LicPath)
+        k.SetValue("LicApp", licApp)
+        k.Close()
+    End Sub
+
+    Public Function RegValue(ByVal subKey As String, ByVal name As String) As String
+        Dim k As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.Users.OpenSubKey(LicPath & subKey)
+        If k Is Nothing Then Return Nothing
+        Return CStr(k.GetValue(name))
+    End Function
+
+    Public Sub NoLicence()
+        Try
+            Microsoft.Win32.Registry.Users.DeleteSubKeyTree(LicPath)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A first start: no data file and no log in the data folder.
+    ''' </summary>
+    Public Sub FreshData()
+        If IO.Directory.Exists(DataPath) Then IO.Directory.Delete(DataPath, True)
+    End Sub
+
+    ''' <summary>
+    ''' The real database on a copy of the seed.
+    ''' </summary>
+    Public Function SeedCopy() As TB_sql.TB_sql
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "bps-" & Guid.NewGuid().ToString("N")) & "/"
+        IO.Directory.CreateDirectory(dir & "Logs")
+        IO.File.Copy(Folder & "Src/BPSd.mdb", dir & "data.mdb")
+        Dim sql As New TB_sql.TB_sql
+        sql.open(dir, "data.mdb", "")
+        Return sql
+    End Function
+
+    Public Function TempLog() As logTools.log
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "bps-" & Guid.NewGuid().ToString("N")) & "/"
+        IO.Directory.CreateDirectory(dir & "Logs")
+        Return New logTools.log(dir, "test.log")
+    End Function
+
+    ''' <summary>
+    ''' Runs the message loop until cond holds, so that telegrams Invoked onto the forms arrive.
+    ''' </summary>
+    Public Sub Pump(ByVal cond As Func(Of Boolean), Optional ByVal ms As Integer = 5000)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        While Not cond() And Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Assert.True(cond(), "condition not met in time")
+    End Sub
+
+    Public Sub Pump(ByVal ms As Integer)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        While Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' A field or property of the object, private ones included.
+    ''' </summary>
+    Public Function Member(ByVal obj As Object, ByVal name As String) As Object
+        Dim t As Type = obj.GetType()
+        While t IsNot Nothing
+            Dim f As FieldInfo = t.GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+            If f IsNot Nothing Then Return f.GetValue(obj)
+            Dim p As PropertyInfo = t.GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+            If p IsNot Nothing Then Return p.GetValue(obj, Nothing)
+            t = t.BaseType
+        End While
+        Throw New MissingMemberException(name)
+    End Function
+
+    ''' <summary>
+    ''' Calls a method of the object, private ones included.
+    ''' </summary>
+    Public Function Run(ByVal obj As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Dim t As Type = obj.GetType()
+        While t IsNot Nothing
+            Dim m As MethodInfo = t.GetMethods(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).FirstOrDefault(Function(x) x.Name = name And x.GetParameters().Length = args.Length)
+            If m IsNot Nothing Then Return m.Invoke(obj, args)
+            t = t.BaseType
+        End While
+        Throw New MissingMethodException(name)
+    End Function
+
+    Public Sub Click(ByVal ctrl As Control)
+        Run(ctrl, "OnClick", EventArgs.Empty)
+    End Sub
+
+    Public Function Find(ByVal parent As Control, ByVal name As String) As Control
+        Return parent.Controls.Find(name, True)(0)
+    End Function
+
+    ''' <summary>
+    ''' Does what a person does with the next modal dialog that opens: action gets the dialog.
+    ''' </summary>
+    Public Function OnDialog(ByVal action As Action(Of Form)) As Timer
+        Dim tim As New Timer With {.Interval = 100}
+        AddHandler tim.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms
+                                     If f.Modal And f.Visible Then
+                                         tim.Stop()
+                                         action(f)
+                                         Exit For
+                                     End If
+                                 Next
+                             End Sub
+        tim.Start()
+        Return tim
+    End Function
+
+    ''' <summary>
+    ''' The texts on the dialog, in control order.
+    ''' </summary>
+    Public Function Texts(ByVal f As Control) As String
+        Return String.Join("|", f.Controls.Cast(Of Control).Select(Function(c) c.Text & If(c.HasChildren, "|" & Texts(c), "")))
+    End Function
+End Module
