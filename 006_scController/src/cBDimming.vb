@@ -24,7 +24,7 @@ Public Class cBDimming
     Private adrDim As String = ""
     Private adrValue As String = ""
     Private adrValueRead As String = ""
-    Private name As String = ""
+    Private buttonName As String = ""
     Private stateSwitch As Boolean = False
     Private brightness As String = ""
     Private heldUp As Boolean = False
@@ -41,8 +41,8 @@ Public Class cBDimming
         ' A press released within 750 ms switches; one held longer starts dimming.
         trigTimer.Interval = 750
 
-        name = parameters(2)
-        L_button.Text = name
+        buttonName = parameters(2)
+        L_button.Text = buttonName
         adrSwitchSend = parameters(3).Split(","c)(0)
         adrSwitch = "[" & parameters(3).Replace(", ", "][") & "]"
         adrDim = parameters(4)
@@ -72,7 +72,7 @@ Public Class cBDimming
     ''' </summary>
     Private Sub setBrightness(ByVal data As String)
         brightness = data
-        If data = "" Then L_button.Text = name Else L_button.Text = name & " " & data & "%"
+        If data = "" Then L_button.Text = buttonName Else L_button.Text = buttonName & " " & data & "%"
     End Sub
 
     Private Sub Bt_down(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles B_up.MouseDown, B_down.MouseDown

@@ -75,16 +75,73 @@ Public Module TestKit
     End Sub
 
     ''' <summary>
+    ''' The data file that Exec and Rows work on: the last seed copy, or the program's own.
+    ''' </summary>
+    Public DataFile As String
+
+    ''' <summary>
     ''' The real database on a copy of the seed.
     ''' </summary>
     Public Function SeedCopy() As TB_sql.TB_sql
         Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "bps-" & Guid.NewGuid().ToString("N")) & "/"
-        IO.Directory.CreateDirectory(dir & "Logs")
-        IO.File.Copy(Folder & "Src/BPSd.mdb", dir & "data.mdb")
+        IO.Directory.CreateDirectory(dir)
+        DataFile = dir & "data.mdb"
+        IO.File.Copy(Folder & "Src/BPSd.mdb", DataFile)
         Dim sql As New TB_sql.TB_sql
         sql.open(dir, "data.mdb", "")
         Return sql
     End Function
+
+    ''' <summary>
+    ''' Runs a statement on DataFile, the values as parameters @0, @1 ...
+    ''' </summary>
+    Public Sub Exec(ByVal statement As String, ByVal ParamArray values() As Object)
+        Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & DataFile)
+            con.Open()
+            Using cmd As New Mono.Data.Sqlite.SqliteCommand(statement, con)
+                For i As Integer = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("@" & i, values(i))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The rows a query on DataFile gives, each column as text.
+    ''' </summary>
+    Public Function Rows(ByVal query As String) As String()()
+        Dim result As New List(Of String())
+        Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & DataFile)
+            con.Open()
+            Using cmd As New Mono.Data.Sqlite.SqliteCommand(query, con)
+                Using r = cmd.ExecuteReader()
+                    While r.Read()
+                        result.Add(Enumerable.Range(0, r.FieldCount).Select(Function(i) CStr(r.GetValue(i))).ToArray())
+                    End While
+                End Using
+            End Using
+        End Using
+        Return result.ToArray()
+    End Function
+
+    ''' <summary>
+    ''' A plug-in page hosted in a shown window, as the main window hosts it.
+    ''' </summary>
+    Public Function Host(ByVal page As Control) As Form
+        Dim f As New Form With {.Size = New Size(800, 500)}
+        f.Controls.Add(page)
+        f.Show()
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Answers a save dialog with the file name, as a person types it and clicks Save.
+    ''' </summary>
+    Public Sub SaveAs(ByVal dialog As SaveFileDialog, ByVal fileName As String)
+        Member(dialog, "fileNameComboBox").Text = fileName
+        CType(Member(dialog, "openSaveButton"), Button).PerformClick()
+    End Sub
 
     Public Function TempLog() As logTools.log
         Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "bps-" & Guid.NewGuid().ToString("N")) & "/"
