@@ -185,6 +185,21 @@ Public Module TestKit
     End Function
 
     ''' <summary>
+    ''' Sets a private field, as a person's pick on a picture would.
+    ''' </summary>
+    Public Sub SetMember(ByVal obj As Object, ByVal name As String, ByVal value As Object)
+        obj.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(obj, value)
+    End Sub
+
+    Public Sub Press(ByVal ctrl As Control)
+        Run(ctrl, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+    End Sub
+
+    Public Sub Release(ByVal ctrl As Control)
+        Run(ctrl, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+    End Sub
+
+    ''' <summary>
     ''' Calls a method of the object, private ones included.
     ''' </summary>
     Public Function Run(ByVal obj As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
