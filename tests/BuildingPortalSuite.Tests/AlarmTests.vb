@@ -17,7 +17,12 @@ Public Class AlarmTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If window IsNot Nothing Then window.Close()
-        If page IsNot Nothing Then page.closeMe()
+        If page IsNot Nothing Then
+            page.closeMe()
+            ' The class A sound repeats until the program ends; here the test ends it, as each
+            ' sound played without a sound device holds a pool thread.
+            CType(Member(page, "aTim"), Timers.Timer).Stop()
+        End If
         sql.closeSql()
         NoLicence()
     End Sub
