@@ -79,7 +79,7 @@ Public Class log
         log("Sys", "- - - - - SESSION END - - - - -")
         filOut.Flush()
         filOut.Close()
-        ' Any later WriteEntry or getLog call fails.
+        ' Any later log or getLog call fails.
         filOut = Nothing
     End Sub
 

@@ -86,19 +86,7 @@ Public Class MeterTests
     <Fact>
     Public Sub MenuShowsExportsAndDeletesTheData()
         Start()
-        Dim menu As scAlarm.cMenu = Member(page, "P_menu")
-        Dim shown As Boolean = False
-        Dim tim As Timer = OnDialog(Sub(d) shown = True)
-        Click(menu.M_show)
-        Pump(300)
-        tim.Stop()
-        Assert.False(shown)
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xml")
-        OnDialog(Sub(d) SaveAs(Member(page, "SaveFilePath"), file))
-        Click(menu.M_export)
-        Assert.Contains("<VALUE>12345</VALUE>", IO.File.ReadAllText(file))
-        OnDialog(Sub(d) Click(Find(d, "B_ok")))
-        Click(menu.M_delete)
+        Assert.Contains("<VALUE>12345</VALUE>", MenuJobs(page))
         Assert.Empty(Logged())
     End Sub
 

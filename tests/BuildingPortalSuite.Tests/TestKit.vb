@@ -141,6 +141,27 @@ Public Module TestKit
     End Function
 
     ''' <summary>
+    ''' The page menu's three jobs, as a person runs them: show data (the log list is keyed for
+    ''' another program and refuses, so nothing opens), export data to a file, and delete data,
+    ''' confirmed. Gives the exported file's text.
+    ''' </summary>
+    Public Function MenuJobs(ByVal page As Control) As String
+        Dim menu As scAlarm.cMenu = Member(page, "P_menu")
+        Dim shown As Boolean = False
+        Dim tim As Timer = OnDialog(Sub(d) shown = True)
+        Click(menu.M_show)
+        Pump(300)
+        tim.Stop()
+        Assert.False(shown)
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xml")
+        OnDialog(Sub(d) SaveAs(Member(page, "SaveFilePath"), file))
+        Click(menu.M_export)
+        OnDialog(Sub(d) Click(Find(d, "B_ok")))
+        Click(menu.M_delete)
+        Return IO.File.ReadAllText(file)
+    End Function
+
+    ''' <summary>
     ''' Answers a save dialog with the file name, as a person types it and clicks Save.
     ''' </summary>
     Public Sub SaveAs(ByVal dialog As SaveFileDialog, ByVal fileName As String)
