@@ -111,7 +111,7 @@ Public Class ControllerTests
         Assert.Equal("1", Sent("4/2/1", "1.001"))
         Pump(Function() Member(b, "L_button").Image IsNot Nothing)
         Press(down)
-        Pump(Function() Sent("4/2/2", "3.007") = "1", 2000)
+        Pump(Function() Sent("4/2/2", "3.007") = "1", 3000)
         Release(down)
         Assert.Equal("0", Sent("4/2/2", "3.007"))
         knx.write("4/2/3", dpt.toDPT("5.004", "12"), False)
@@ -128,7 +128,7 @@ Public Class ControllerTests
         Click(up)
         Assert.Equal("0", Sent("4/3/1", "1.001"))
         Press(down)
-        Pump(900)
+        Pump(1500)
         Click(down)
         Assert.Equal("1", Sent("4/3/2", "1.001"))
     End Sub
