@@ -440,9 +440,9 @@ Public Class Controller
     ''' wsArr holds Temperature, Wind, Light and Rain in that order; rain is 1 bit, the rest 9.001.
     ''' </summary>
     Private Sub KNX_event(ByVal address As String, ByVal data As Object) Handles knx.KNX_event
-        Dim updaters() As updateWSCallback = {AddressOf P_ws.updateTemp, AddressOf P_ws.updateWind, AddressOf P_ws.updateLight, AddressOf P_ws.updateRain}
         For i As Integer = 0 To 3
             If wsArr(i)(0) = "Enabled" And wsArr(i)(1) = address Then
+                Dim updaters() As updateWSCallback = {AddressOf P_ws.updateTemp, AddressOf P_ws.updateWind, AddressOf P_ws.updateLight, AddressOf P_ws.updateRain}
                 If i = 3 Then data = dpt.fromDPT("1.001", data, False) Else data = dpt.fromDPT("9.001", data, False)
                 Me.Invoke(updaters(i), data)
             End If

@@ -26,7 +26,6 @@ Public Class cBDimming
     Private adrValueRead As String = ""
     Private buttonName As String = ""
     Private stateSwitch As Boolean = False
-    Private brightness As String = ""
     Private heldUp As Boolean = False
     Private dimming As Boolean = False
     Private WithEvents trigTimer As Timers.Timer
@@ -71,7 +70,6 @@ Public Class cBDimming
     ''' Shows the brightness from the bus after the name, e.g. "Hall 40%".
     ''' </summary>
     Private Sub setBrightness(ByVal data As String)
-        brightness = data
         If data = "" Then L_button.Text = buttonName Else L_button.Text = buttonName & " " & data & "%"
     End Sub
 

@@ -8,7 +8,6 @@ Imports TB_sql
 ''' </summary>
 Public Class LoggerConfig
     Dim pKey As String = "softDesk"
-    Dim appPath As String
     Dim l As New langLib.Translation
     Dim sql As TB_sql.TB_sql 'Database access
 
@@ -24,7 +23,6 @@ Public Class LoggerConfig
         Me.Visible = False
         ' With a wrong key the contents are replaced by a lock label, and sql is never set.
         If key = pKey Then
-            appPath = My.Application.Info.DirectoryPath & "\"
             l = lang
             sql = sqlCon
 

@@ -81,7 +81,7 @@ Public Class dMeterSet
     End Sub
 
     Private Function stamp() As String
-        Return Now.ToString("yyyy-MM-dd") & "  " & Now.ToString("HH:mm:ss")
+        Return Now.ToString("yyyy-MM-dd  HH:mm:ss")
     End Function
 
 End Class

@@ -34,13 +34,11 @@ Namespace DPT_info
         End Function
 
         ''' <summary>
-        ''' Decodes a payload of the type to its value as text. Plain number text, which some
-        ''' buttons put on the bus, is read as that one-byte value. The flag is taken by every
-        ''' caller as False and changes nothing here.
+        ''' Decodes a payload of the type to its value as text. The flag is taken by every caller as
+        ''' False and changes nothing here.
         ''' </summary>
         Public Function fromDPT(ByVal dpt As String, ByVal data As Object, Optional ByVal flag As Boolean = False) As String
-            Dim b() As Byte
-            If TypeOf data Is String Then b = New Byte() {CByte(CInt(data))} Else b = data
+            Dim b() As Byte = data
             Select Case dpt.Split("."c)(0)
                 Case "1"
                     Return CStr(b(b.Length - 1) And 1)
