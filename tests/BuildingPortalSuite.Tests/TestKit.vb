@@ -19,11 +19,6 @@ Public Module TestKit
     Sub New()
         ' The KNX stand-in's port, away from a running program's.
         Environment.SetEnvironmentVariable("BPS_KNX_PORT", "47011")
-        ' Alarm sounds go to ALSA's null device: without a sound device each sound played would
-        ' hold a pool thread, and the buttons' hold timers would wait for one.
-        Dim alsa As String = IO.Path.Combine(IO.Path.GetTempPath(), "bps-asound.conf")
-        IO.File.WriteAllText(alsa, "pcm.!default { type null }" & vbLf)
-        Environment.SetEnvironmentVariable("ALSA_CONFIG_PATH", alsa)
     End Sub
 
     ''' <summary>
