@@ -2,7 +2,7 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing
 
 Public Class About1x
-    Private pKey As String = "zalvaRo"
+    Private pKey As String = "softDesk"
 
 #Region " Fenster ziehen "
     ' Fenster ziehen

@@ -1,6 +1,6 @@
 Public Class LogList1x
 
-    Private pKey As String = "zalvaRo"
+    Private pKey As String = "softDesk"
     Private moveStatus As Boolean
     Private moveX As Integer = 0
     Private moveY As Integer = 0

@@ -167,7 +167,11 @@ Public Class AlarmTests
         AlarmRow(1, "Door", "A", "1/1/1")
         Bus("1/1/1", "1")
         Start()
-        Dim exported As String = MenuJobs(page)
+        Dim listed() As String = Nothing
+        Dim exported As String = MenuJobs(page, listed)
+        Assert.Equal(3, listed.Length)
+        Assert.Equal({"LogList1x", "Date|Time|Type|Class|Name|Address|Message"}, listed.Take(2))
+        Assert.EndsWith("|Alarm set|A|Door|1/1/1|Door message", listed(2))
         Assert.Contains("<ALARM_LOG", exported)
         Assert.Contains("<NAME>Door</NAME>", exported)
         Assert.Empty(Logged())

@@ -57,7 +57,11 @@ Public Class LoggerTests
         Start()
         knx.write("5/1/1", dpt.toDPT("9.001", "22"), False)
         Pump(Function() Logged().Length = 1)
-        Assert.Contains("<NAME>Temp</NAME>", MenuJobs(page))
+        Dim listed() As String = Nothing
+        Assert.Contains("<NAME>Temp</NAME>", MenuJobs(page, listed))
+        Assert.Equal(3, listed.Length)
+        Assert.Equal({"LogList1x", "Date|Time|Name|Address|Value"}, listed.Take(2))
+        Assert.EndsWith("|Temp|5/1/1|22 " & Chr(176) & "C", listed(2))
         Assert.Empty(Logged())
         Assert.Equal("", Member(page, "L_list").Text)
     End Sub

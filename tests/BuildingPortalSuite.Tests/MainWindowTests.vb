@@ -129,20 +129,31 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub LogAndAboutDialogsRefuseTheProgramsKey()
+    Public Sub LogButtonListsTheSessionsLogAt1xAnd2x()
         Start()
-        Dim shown As Boolean = False
-        Dim tim As Timer = OnDialog(Sub(d)
-                                        shown = True
-                                        d.Close()
-                                    End Sub)
+        Dim shown() As String = Nothing
+        OnDialog(Sub(d) shown = Closed(d))
         ClickOn("Bs_status")
+        Assert.Equal({"LogList1x", "Date & time|Source|Log entry"}, shown.Take(2))
+        Assert.Contains(shown, Function(r) r.EndsWith("|Sys|KNX loaded ok"))
+        Assert.EndsWith("|Sys|Components loaded ok (4 components found)", shown.Last())
+        ClickOn("Bs_zoom")
+        OnDialog(Sub(d) shown = Closed(d))
+        ClickOn("Bs_status")
+        Assert.Equal("LogList2x", shown(0))
+        Assert.Contains(shown, Function(r) r.EndsWith("|Sys|KNX loaded ok"))
+    End Sub
+
+    <Fact>
+    Public Sub AboutButtonShowsTheAboutTextAndVersion()
+        Start()
+        Dim shown() As String = Nothing
+        OnDialog(Sub(d) shown = Closed(d))
         ClickOn("Bs_om")
-        Pump(300)
-        tim.Stop()
-        Assert.False(shown)
-        ' The log button read the log, which wrote the entries so far to the file.
-        Assert.Contains("Sys" & vbTab & "KNX loaded ok", LogLines())
+        Assert.Equal("About1x", shown(0))
+        Assert.Contains("About BuildingPortalSuite", shown(1))
+        Assert.Contains("BuildingPortalSuite is a product from PeldeLor.", shown(1))
+        Assert.StartsWith("v 1.0.0.0|", shown(1))
     End Sub
 
     <Fact>

@@ -86,8 +86,28 @@ Public Class MeterTests
     <Fact>
     Public Sub MenuShowsExportsAndDeletesTheData()
         Start()
-        Assert.Contains("<VALUE>12345</VALUE>", MenuJobs(page))
+        Dim rows As Integer = Logged().Length
+        Dim listed() As String = Nothing
+        Assert.Contains("<VALUE>12345</VALUE>", MenuJobs(page, listed))
+        Assert.Equal(rows + 2, listed.Length)
+        Assert.Equal({"LogList1x", "Date|Time|Type|Name|Address|Value"}, listed.Take(2))
+        Assert.Contains(listed, Function(r) r.EndsWith("|Meter reading|Main|6/1/1|12345"))
         Assert.Empty(Logged())
+    End Sub
+
+    <Fact>
+    Public Sub FailedExportIsReportedInTheInfoBoxAt2x()
+        Start()
+        page.showMe(2)
+        Dim shown() As String = Nothing
+        OnDialog(Sub(d)
+                     SaveAs(Member(page, "SaveFilePath"), IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"), "x.xml"))
+                     OnDialog(Sub(i) shown = Closed(i))
+                 End Sub)
+        Click(CType(Member(page, "P_menu"), scAlarm.cMenu).M_export)
+        Assert.Equal("Info2x", shown(0))
+        Assert.Contains("Error Meter", shown(1))
+        Assert.Contains("Error exporting data:", shown(1))
     End Sub
 
     <Fact>

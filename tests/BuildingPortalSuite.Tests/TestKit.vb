@@ -136,24 +136,41 @@ Public Module TestKit
     End Function
 
     ''' <summary>
-    ''' The page menu's three jobs, as a person runs them: show data (the log list is keyed for
-    ''' another program and refuses, so nothing opens), export data to a file, and delete data,
-    ''' confirmed. Gives the exported file's text.
+    ''' The page menu's three jobs, as a person runs them: show data (listed gets the list shown),
+    ''' export data to a file, and delete data, confirmed. Gives the exported file's text.
     ''' </summary>
-    Public Function MenuJobs(ByVal page As Control) As String
+    Public Function MenuJobs(ByVal page As Control, ByRef listed() As String) As String
         Dim menu As scAlarm.cMenu = Member(page, "P_menu")
-        Dim shown As Boolean = False
-        Dim tim As Timer = OnDialog(Sub(d) shown = True)
+        Dim shown() As String = Nothing
+        OnDialog(Sub(d) shown = Closed(d))
         Click(menu.M_show)
-        Pump(300)
-        tim.Stop()
-        Assert.False(shown)
+        listed = shown
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xml")
         OnDialog(Sub(d) SaveAs(Member(page, "SaveFilePath"), file))
         Click(menu.M_export)
         OnDialog(Sub(d) Click(Find(d, "B_ok")))
         Click(menu.M_delete)
         Return IO.File.ReadAllText(file)
+    End Function
+
+    ''' <summary>
+    ''' What the dialog shows, closed with its Ok button: its type, then its texts, or for a log
+    ''' list its columns and a line a row, fields parted by "|".
+    ''' </summary>
+    Public Function Closed(ByVal d As Form) As String()
+        Dim shown As New List(Of String) From {d.GetType().Name}
+        Dim list() As Control = d.Controls.Find("L_list", False)
+        If list.Length = 0 Then
+            shown.Add(Texts(d))
+        Else
+            Dim lv As ListView = list(0)
+            shown.Add(String.Join("|", lv.Columns.Cast(Of ColumnHeader).Select(Function(c) c.Text)))
+            For Each item As ListViewItem In lv.Items
+                shown.Add(String.Join("|", item.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(i) i.Text)))
+            Next
+        End If
+        Click(Find(d, "B_ok"))
+        Return shown.ToArray()
     End Function
 
     ''' <summary>
