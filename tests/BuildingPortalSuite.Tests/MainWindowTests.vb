@@ -131,17 +131,15 @@ Public Class MainWindowTests
     <Fact>
     Public Sub LogButtonListsTheSessionsLogAt1xAnd2x()
         Start()
-        Dim shown() As String = Nothing
-        OnDialog(Sub(d) shown = Closed(d))
-        ClickOn("Bs_status")
-        Assert.Equal({"LogList1x", "Date & time|Source|Log entry"}, shown.Take(2))
-        Assert.Contains(shown, Function(r) r.EndsWith("|Sys|KNX loaded ok"))
-        Assert.EndsWith("|Sys|Components loaded ok (4 components found)", shown.Last())
-        ClickOn("Bs_zoom")
-        OnDialog(Sub(d) shown = Closed(d))
-        ClickOn("Bs_status")
-        Assert.Equal("LogList2x", shown(0))
-        Assert.Contains(shown, Function(r) r.EndsWith("|Sys|KNX loaded ok"))
+        For Each list As String In {"LogList1x", "LogList2x"}
+            Dim shown() As String = Nothing
+            OnDialog(Sub(d) shown = Closed(d))
+            ClickOn("Bs_status")
+            Assert.Equal({list, "Date & time|Source|Log entry"}, shown.Take(2))
+            Assert.Contains(shown, Function(r) r.EndsWith("|Sys|KNX loaded ok"))
+            Assert.EndsWith("|Sys|Components loaded ok (4 components found)", shown.Last())
+            ClickOn("Bs_zoom")
+        Next
     End Sub
 
     <Fact>
