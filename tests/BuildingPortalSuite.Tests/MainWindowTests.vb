@@ -62,10 +62,7 @@ Public Class MainWindowTests
         IO.File.Move(Folder & "Src/BPSd.mdb", Folder & "Src/BPSd.mdb.away")
         Try
             Dim report As String = ""
-            OnDialog(Sub(d)
-                         report = Texts(d)
-                         Click(Find(d, "B_ok"))
-                     End Sub)
+            OnDialog(Sub(d) report = Closed(d)(1))
             form = New Global.BuildingPortalSuite.BuildingPortalSuite
             form.Show()
             Pump(Function() report <> "")
