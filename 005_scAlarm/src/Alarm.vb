@@ -768,7 +768,7 @@ Public Class Alarm
 
             Case "EXPORT DATA"
                 SaveFilePath.Title = l.word("Export alarm log")
-                SaveFilePath.FileName = "Alarm log export_" & Now.Date & ".xml"
+                SaveFilePath.FileName = "Alarm log export_" & Now.Date.ToString("yyyy-MM-dd") & ".xml"
 
                 Dim ans As DialogResult = SaveFilePath.ShowDialog()
 

@@ -276,7 +276,7 @@ Public Class Logger
                 End Select
             Case "EXPORT DATA"
                 SaveFilePath.Title = l.word("Export logged values")
-                SaveFilePath.FileName = "Logger values export_" & Now.Date & ".xml"
+                SaveFilePath.FileName = "Logger values export_" & Now.Date.ToString("yyyy-MM-dd") & ".xml"
                 Dim result As DialogResult = SaveFilePath.ShowDialog
                 If result = Windows.Forms.DialogResult.OK Then
                     Dim titels() As String = {l.word("Date"), l.word("Time"), l.word("Name"), l.word("Address"), l.word("Value")}

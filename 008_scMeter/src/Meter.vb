@@ -498,7 +498,7 @@ Public Class Meter
                 End Select
             Case "EXPORT DATA"
                 SaveFilePath.Title = l.word("Export meter log")
-                SaveFilePath.FileName = "Meter log export_" & Now.Date & ".xml"
+                SaveFilePath.FileName = "Meter log export_" & Now.Date.ToString("yyyy-MM-dd") & ".xml"
                 Dim fileR As DialogResult = SaveFilePath.ShowDialog()
                 If fileR = DialogResult.OK Then
                     Dim cols() As String = {l.word("Date"), l.word("Time"), l.word("Type"), l.word("Name"), l.word("Address"), l.word("Value")}

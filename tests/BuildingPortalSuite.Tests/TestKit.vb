@@ -137,7 +137,8 @@ Public Module TestKit
 
     ''' <summary>
     ''' The page menu's three jobs, as a person runs them: show data (listed gets the list shown),
-    ''' export data to a file, and delete data, confirmed. Gives the exported file's text.
+    ''' export data under the file name the page offers, in a new folder (an error box fails the
+    ''' test), and delete data, confirmed. Gives the exported file's text.
     ''' </summary>
     Public Function MenuJobs(ByVal page As Control, ByRef listed() As String) As String
         Dim menu As scAlarm.cMenu = Member(page, "P_menu")
@@ -145,9 +146,19 @@ Public Module TestKit
         OnDialog(Sub(d) shown = Closed(d))
         Click(menu.M_show)
         listed = shown
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xml")
-        OnDialog(Sub(d) SaveAs(Member(page, "SaveFilePath"), file))
+        Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Dim file As String = Nothing
+        Dim errorBox As Timer = Nothing
+        Dim failed() As String = Nothing
+        OnDialog(Sub(d)
+                     Dim dialog As SaveFileDialog = Member(page, "SaveFilePath")
+                     file = IO.Path.Combine(folder, dialog.FileName)
+                     SaveAs(dialog, file)
+                     errorBox = OnDialog(Sub(e) failed = Closed(e))
+                 End Sub)
         Click(menu.M_export)
+        errorBox.Stop()
+        Assert.Null(failed)
         OnDialog(Sub(d) Click(Find(d, "B_ok")))
         Click(menu.M_delete)
         Return IO.File.ReadAllText(file)
