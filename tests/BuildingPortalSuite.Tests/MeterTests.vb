@@ -99,12 +99,7 @@ Public Class MeterTests
     Public Sub FailedExportIsReportedInTheInfoBoxAt2x()
         Start()
         page.showMe(2)
-        Dim shown() As String = Nothing
-        OnDialog(Sub(d)
-                     SaveAs(Member(page, "SaveFilePath"), IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"), "x.xml"))
-                     OnDialog(Sub(i) shown = Closed(i))
-                 End Sub)
-        Click(CType(Member(page, "P_menu"), scAlarm.cMenu).M_export)
+        Dim shown() As String = Export(page, Function(offered) IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"), "x.xml"))
         Assert.Equal("Info2x", shown(0))
         Assert.Contains("Error Meter", shown(1))
         Assert.Contains("Error exporting data:", shown(1))

@@ -148,20 +148,30 @@ Public Module TestKit
         listed = shown
         Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
         Dim file As String = Nothing
+        Assert.Null(Export(page, Function(offered)
+                                     file = IO.Path.Combine(folder, offered)
+                                     Return file
+                                 End Function))
+        OnDialog(Sub(d) Click(Find(d, "B_ok")))
+        Click(menu.M_delete)
+        Return IO.File.ReadAllText(file)
+    End Function
+
+    ''' <summary>
+    ''' The page menu's export, saved as the path made from the file name the page offers. Gives
+    ''' the error box the page shows instead, closed with its Ok button, or Nothing.
+    ''' </summary>
+    Public Function Export(ByVal page As Control, ByVal path As Func(Of String, String)) As String()
         Dim errorBox As Timer = Nothing
         Dim failed() As String = Nothing
         OnDialog(Sub(d)
                      Dim dialog As SaveFileDialog = Member(page, "SaveFilePath")
-                     file = IO.Path.Combine(folder, dialog.FileName)
-                     SaveAs(dialog, file)
+                     SaveAs(dialog, path(dialog.FileName))
                      errorBox = OnDialog(Sub(e) failed = Closed(e))
                  End Sub)
-        Click(menu.M_export)
+        Click(CType(Member(page, "P_menu"), scAlarm.cMenu).M_export)
         errorBox.Stop()
-        Assert.Null(failed)
-        OnDialog(Sub(d) Click(Find(d, "B_ok")))
-        Click(menu.M_delete)
-        Return IO.File.ReadAllText(file)
+        Return failed
     End Function
 
     ''' <summary>
