@@ -110,6 +110,8 @@ Public Class Alarm
 
             readTim = New Timers.Timer()
             readTim.Interval = readTimInt
+            ' The poll raises alarms on the panel, so it runs on the thread that owns this control.
+            readTim.SynchronizingObject = Me
 
             startReadTim()
 
@@ -132,6 +134,7 @@ Public Class Alarm
 
     Public Sub closeMe()
         endReadTim()
+        aTim.Stop()
         log.log("Alarm", "Component closed")
     End Sub
 
@@ -379,9 +382,15 @@ Public Class Alarm
         End If
     End Sub
 
+    Private Function xmlText(ByVal value As String) As String
+        ' Replaces <, >, &, " and ' with entities so logged text cannot break the XML.
+        Return System.Security.SecurityElement.Escape(value)
+    End Function
+
     Private Sub exportDataXML(ByVal fileName As String, ByVal cols As String(), ByVal data As ArrayList)
+        Dim fStream As StreamWriter = Nothing
         Try
-            Dim fStream As StreamWriter = New StreamWriter(fileName)
+            fStream = New StreamWriter(fileName)
 
             fStream.WriteLine("<?xml version=""1.0"" encoding=""UTF-8"" standalone=""yes"" ?> ")
             fStream.WriteLine("<!--  Alarm log export from BuildingPortalSuite  -->")
@@ -389,15 +398,15 @@ Public Class Alarm
 
             For Each row As String() In data
                 fStream.WriteLine("<LOG_ITEM>")
-                ' Tag names are the translated column titles in upper case. They must be in the
-                ' same order as the SELECT columns passed in data.
-                fStream.WriteLine("<" & cols(0).ToUpper & ">" & row(0) & "</" & cols(0).ToUpper & ">")
-                fStream.WriteLine("<" & cols(1).ToUpper & ">" & row(1) & "</" & cols(1).ToUpper & ">")
-                fStream.WriteLine("<" & cols(2).ToUpper & ">" & row(2) & "</" & cols(2).ToUpper & ">")
-                fStream.WriteLine("<" & cols(3).ToUpper & ">" & row(3) & "</" & cols(3).ToUpper & ">")
-                fStream.WriteLine("<" & cols(4).ToUpper & ">" & row(4) & "</" & cols(4).ToUpper & ">")
-                fStream.WriteLine("<" & cols(5).ToUpper & ">" & row(5) & "</" & cols(5).ToUpper & ">")
-                fStream.WriteLine("<" & cols(6).ToUpper & ">" & row(6) & "</" & cols(6).ToUpper & ">")
+                ' Tag names are the translated column titles in upper case, spaces as underscores.
+                ' They must be in the same order as the SELECT columns passed in data.
+                fStream.WriteLine("<" & cols(0).ToUpper.Replace(" ", "_") & ">" & xmlText(row(0)) & "</" & cols(0).ToUpper.Replace(" ", "_") & ">")
+                fStream.WriteLine("<" & cols(1).ToUpper.Replace(" ", "_") & ">" & xmlText(row(1)) & "</" & cols(1).ToUpper.Replace(" ", "_") & ">")
+                fStream.WriteLine("<" & cols(2).ToUpper.Replace(" ", "_") & ">" & xmlText(row(2)) & "</" & cols(2).ToUpper.Replace(" ", "_") & ">")
+                fStream.WriteLine("<" & cols(3).ToUpper.Replace(" ", "_") & ">" & xmlText(row(3)) & "</" & cols(3).ToUpper.Replace(" ", "_") & ">")
+                fStream.WriteLine("<" & cols(4).ToUpper.Replace(" ", "_") & ">" & xmlText(row(4)) & "</" & cols(4).ToUpper.Replace(" ", "_") & ">")
+                fStream.WriteLine("<" & cols(5).ToUpper.Replace(" ", "_") & ">" & xmlText(row(5)) & "</" & cols(5).ToUpper.Replace(" ", "_") & ">")
+                fStream.WriteLine("<" & cols(6).ToUpper.Replace(" ", "_") & ">" & xmlText(row(6)) & "</" & cols(6).ToUpper.Replace(" ", "_") & ">")
                 fStream.WriteLine("</LOG_ITEM>")
             Next
 
@@ -406,6 +415,12 @@ Public Class Alarm
             fStream.Close()
             fStream.Dispose()
         Catch ex As Exception
+            ' The file is released even when a write failed. A second failure while closing
+            ' adds nothing to the report below.
+            Try
+                If fStream IsNot Nothing Then fStream.Close()
+            Catch
+            End Try
             log.log("Alarm-(eX)", "Alarm-1: Couldn't export logged data")
             log.log("Alarm-(eX)", "Alarm-2: " & ex.Message)
             info("Error Alarm", "Error exporting data:" & vbNewLine & "- " & ex.Message)
@@ -452,6 +467,9 @@ Public Class Alarm
 
                 If currentClass = "" Or currentClass = "C" Or currentClass = "B" Then
                     currentIndex = 0
+                Else
+                    ' The shown A alarm moves one place down, and stays shown.
+                    currentIndex += 1
                 End If
 
                 If audioA Is Nothing Then
@@ -477,6 +495,8 @@ Public Class Alarm
 
                 If currentClass = "" Or currentClass = "C" Then
                     currentIndex = lastIndex
+                ElseIf lastIndex <= currentIndex Then
+                    currentIndex += 1
                 End If
 
                 If audioB Is Nothing Then
@@ -506,6 +526,8 @@ Public Class Alarm
 
                 If currentClass = "" Then
                     currentIndex = lastIndex
+                ElseIf lastIndex <= currentIndex Then
+                    currentIndex += 1
                 End If
 
                 If audioC Is Nothing Then
@@ -543,6 +565,8 @@ Public Class Alarm
         If alarmIndex > -1 Then
             activeAlarms.RemoveAt(alarmIndex)
             activeAlarmClass.RemoveAt(alarmIndex)
+            ' An entry removed before the shown one moves it up one place.
+            If alarmIndex < currentIndex Then currentIndex -= 1
 
             ' Keeps currentIndex on the last entry after a removal at the end. When the list
             ' becomes empty, this gives -1, and updateAlarmPan then clears the panel.
@@ -614,9 +638,10 @@ Public Class Alarm
         For i = 0 To alarmSets.Count - 1
             If address = alarmSets(i).address And Not alarmSets(i).active Then
 
-                ' The telegram value is read as DPT 1.001, so it is compared with "1" or "0".
-                data = dpt.fromDPT("1.001", data, False)
-                If (data = "1" And Not alarmSets(i).invertAlarm) Or (data = "0" And alarmSets(i).invertAlarm) Then
+                ' The telegram value is read as DPT 1.001, so it is compared with "1" or "0". data
+                ' stays the raw telegram for the next alarm on the same address.
+                Dim value As String = dpt.fromDPT("1.001", data, False)
+                If (value = "1" And Not alarmSets(i).invertAlarm) Or (value = "0" And alarmSets(i).invertAlarm) Then
                     ' The alarm is marked active before Invoke, so repeated telegrams for it take
                     ' the end branch instead of raising it again.
                     alarmSets(i).active = True
@@ -630,10 +655,10 @@ Public Class Alarm
 
             ElseIf address = alarmSets(i).address Then
 
-                data = dpt.fromDPT("1.001", data, False)
+                Dim value As String = dpt.fromDPT("1.001", data, False)
                 ' The end condition is the reverse of the start condition, taking invertAlarm into
                 ' account.
-                If (data = "1" And alarmSets(i).invertAlarm) Or (data = "0" And Not alarmSets(i).invertAlarm) Then
+                If (value = "1" And alarmSets(i).invertAlarm) Or (value = "0" And Not alarmSets(i).invertAlarm) Then
                     alarmSets(i).active = False
                     alarmSets(i).alarmTime = ""
 

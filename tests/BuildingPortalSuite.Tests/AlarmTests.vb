@@ -107,6 +107,34 @@ Public Class AlarmTests
     End Sub
 
     <Fact>
+    Public Sub AlarmsOnOneAddressAreRaisedAndEndedTogether()
+        AlarmRow(1, "Door", "A", "1/1/1")
+        AlarmRow(2, "Gate", "C", "1/1/1")
+        Bus("1/1/1", "0")
+        Start()
+        Bus("1/1/1", "1")
+        Pump(Function() Active().Count = 2)
+        Bus("1/1/1", "0")
+        Pump(Function() Active().Count = 0)
+    End Sub
+
+    <Fact>
+    Public Sub PollRaisesAnAcknowledgedAlarmOnThePagesThread()
+        AlarmRow(1, "Door", "A", "1/1/1")
+        Bus("1/1/1", "1")
+        Start()
+        Click(Member(page, "B_ack"))
+        Assert.Empty(Active())
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            CType(Member(page, "readTim"), Timers.Timer).Interval = 50
+            Pump(Function() Shown() = "Door")
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub InvertedAlarmIsRaisedByZero()
         AlarmRow(1, "Pump", "C", "1/1/1", invert:=True)
         Bus("1/1/1", "1")
@@ -147,6 +175,25 @@ Public Class AlarmTests
     End Sub
 
     <Fact>
+    Public Sub ShownAlarmStaysShownWhileOthersComeAndGoBeforeIt()
+        AlarmRow(1, "Door", "A", "1/1/1")
+        AlarmRow(2, "Fire", "A", "1/1/4")
+        AlarmRow(3, "Window", "B", "1/1/2")
+        AlarmRow(4, "Pump", "B", "1/1/3")
+        For Each a As String In {"1/1/1", "1/1/2", "1/1/3", "1/1/4"}
+            Bus(a, "0")
+        Next
+        Start()
+        For Each change As String() In {({"1/1/2", "1", "Window", "1(1)"}), ({"1/1/3", "1", "Window", "2(2)"}), ({"1/1/1", "1", "Door", "1(3)"}), ({"1/1/4", "1", "Door", "2(4)"}), ({"1/1/4", "0", "Door", "1(3)"})}
+            Bus(change(0), change(1))
+            Pump(Function() Member(page, "L_currentAlarm").Text = change(3))
+            Assert.Equal(change(2), Shown())
+        Next
+        Click(Member(page, "B_ack"))
+        Assert.Equal({"Alarm acknowledged manually", "Door", "A"}, Logged().Last())
+    End Sub
+
+    <Fact>
     Public Sub AcknowledgeEndsTheShownAlarmWhichTheBusCanRaiseAgain()
         AlarmRow(1, "Door", "A", "1/1/1")
         AlarmRow(2, "Window", "B", "1/1/2")
@@ -164,16 +211,15 @@ Public Class AlarmTests
 
     <Fact>
     Public Sub MenuShowsExportsAndDeletesTheData()
-        AlarmRow(1, "Door", "A", "1/1/1")
+        AlarmRow(1, "Door & Gate", "A", "1/1/1")
         Bus("1/1/1", "1")
         Start()
         Dim listed() As String = Nothing
         Dim exported As String = MenuJobs(page, listed)
         Assert.Equal(3, listed.Length)
         Assert.Equal({"LogList1x", "Date|Time|Type|Class|Name|Address|Message"}, listed.Take(2))
-        Assert.EndsWith("|Alarm set|A|Door|1/1/1|Door message", listed(2))
-        Assert.Contains("<ALARM_LOG", exported)
-        Assert.Contains("<NAME>Door</NAME>", exported)
+        Assert.EndsWith("|Alarm set|A|Door & Gate|1/1/1|Door & Gate message", listed(2))
+        Assert.Equal("Door & Gate", Xml.Linq.XDocument.Parse(exported).Root.Element("LOG_ITEM").Element("NAME").Value)
         Assert.Empty(Logged())
         Assert.Equal("", Member(page, "L_list").Text)
     End Sub
