@@ -191,23 +191,29 @@ Public Class Logger
         End If
     End Sub
 
+    Private Function xmlText(ByVal value As String) As String
+        ' Replaces <, >, &, " and ' with entities so logged text cannot break the XML.
+        Return System.Security.SecurityElement.Escape(value)
+    End Function
+
     ''' <summary>
     ''' cols must hold five names and every row at least five fields. The uppercased, translated
-    ''' column titles become the element names.
+    ''' column titles, spaces as underscores, become the element names.
     ''' </summary>
     Private Sub exportDataXML(ByVal fileName As String, ByVal cols() As String, ByVal data As ArrayList)
+        Dim stream As StreamWriter = Nothing
         Try
-            Dim stream As New StreamWriter(fileName)
+            stream = New StreamWriter(fileName)
             stream.WriteLine("<?xml version=""1.0"" encoding=""UTF-8"" standalone=""yes"" ?> ")
             stream.WriteLine("<!--  Logged values export from BuildingPortalSuite  -->")
             stream.WriteLine("<LOGGER_LOG xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"">")
             For Each row As String() In data
                 stream.WriteLine("<LOG_ITEM>")
-                stream.WriteLine("<" & cols(0).ToUpper & ">" & row(0) & "</" & cols(0).ToUpper & ">")
-                stream.WriteLine("<" & cols(1).ToUpper & ">" & row(1) & "</" & cols(1).ToUpper & ">")
-                stream.WriteLine("<" & cols(2).ToUpper & ">" & row(2) & "</" & cols(2).ToUpper & ">")
-                stream.WriteLine("<" & cols(3).ToUpper & ">" & row(3) & "</" & cols(3).ToUpper & ">")
-                stream.WriteLine("<" & cols(4).ToUpper & ">" & row(4) & "</" & cols(4).ToUpper & ">")
+                stream.WriteLine("<" & cols(0).ToUpper.Replace(" ", "_") & ">" & xmlText(row(0)) & "</" & cols(0).ToUpper.Replace(" ", "_") & ">")
+                stream.WriteLine("<" & cols(1).ToUpper.Replace(" ", "_") & ">" & xmlText(row(1)) & "</" & cols(1).ToUpper.Replace(" ", "_") & ">")
+                stream.WriteLine("<" & cols(2).ToUpper.Replace(" ", "_") & ">" & xmlText(row(2)) & "</" & cols(2).ToUpper.Replace(" ", "_") & ">")
+                stream.WriteLine("<" & cols(3).ToUpper.Replace(" ", "_") & ">" & xmlText(row(3)) & "</" & cols(3).ToUpper.Replace(" ", "_") & ">")
+                stream.WriteLine("<" & cols(4).ToUpper.Replace(" ", "_") & ">" & xmlText(row(4)) & "</" & cols(4).ToUpper.Replace(" ", "_") & ">")
                 stream.WriteLine("</LOG_ITEM>")
             Next
             stream.WriteLine("</LOGGER_LOG>")
@@ -215,6 +221,12 @@ Public Class Logger
             stream.Close()
             stream.Dispose()
         Catch ex As Exception
+            ' The file is released even when a write failed. A second failure while closing
+            ' adds nothing to the report below.
+            Try
+                If stream IsNot Nothing Then stream.Close()
+            Catch
+            End Try
             log.log("Logger-(eX)", "Logger-1: Couldn't export logged data")
             log.log("Logger-(eX)", "Logger-2: " & ex.Message)
             info("Error Logger", "Error exporting data:" & vbNewLine & "- " & ex.Message)
@@ -229,11 +241,12 @@ Public Class Logger
         ' Every set whose address matches is logged, not just the first one.
         For n As Integer = 0 To loggerSets.Count - 1
             If address = loggerSets(n).address Then
-                data = dpt.fromDPT(CStr(loggerSets(n).DPT), data, False)
+                ' data stays the raw telegram for the next set on the same address.
+                Dim value As Object = dpt.fromDPT(CStr(loggerSets(n).DPT), data, False)
                 Dim cb As New logDataCallback(AddressOf logData)
                 ' Invoke runs logData on the thread that owns this control's handle, which the
                 ' L_list update needs. The caller waits until it returns.
-                Invoke(cb, {n, CStr(data)})
+                Invoke(cb, {n, CStr(value)})
             End If
         Next
     End Sub

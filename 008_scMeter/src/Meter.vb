@@ -335,8 +335,9 @@ Public Class Meter
     End Function
 
     Private Sub exportDataXML(ByVal fileName As String, ByVal cols() As String, ByVal data As ArrayList)
+        Dim fWriter As System.IO.StreamWriter = Nothing
         Try
-            Dim fWriter As New System.IO.StreamWriter(fileName)
+            fWriter = New System.IO.StreamWriter(fileName)
             ' StreamWriter(path) writes UTF-8, which matches the encoding declared here.
             fWriter.WriteLine("<?xml version=""1.0"" encoding=""UTF-8"" standalone=""yes"" ?> ")
             fWriter.WriteLine("<!--  Meter log export from BuildingPortalSuite  -->")
@@ -344,12 +345,12 @@ Public Class Meter
             ' Each row needs six entries, which matches the six columns selected by the callers.
             For Each row() As String In data
                 fWriter.WriteLine("<LOG_ITEM>")
-                fWriter.WriteLine("<" & cols(0).ToUpper & ">" & xmlText(row(0)) & "</" & cols(0).ToUpper & ">")
-                fWriter.WriteLine("<" & cols(1).ToUpper & ">" & xmlText(row(1)) & "</" & cols(1).ToUpper & ">")
-                fWriter.WriteLine("<" & cols(2).ToUpper & ">" & xmlText(row(2)) & "</" & cols(2).ToUpper & ">")
-                fWriter.WriteLine("<" & cols(3).ToUpper & ">" & xmlText(row(3)) & "</" & cols(3).ToUpper & ">")
-                fWriter.WriteLine("<" & cols(4).ToUpper & ">" & xmlText(row(4)) & "</" & cols(4).ToUpper & ">")
-                fWriter.WriteLine("<" & cols(5).ToUpper & ">" & xmlText(row(5)) & "</" & cols(5).ToUpper & ">")
+                fWriter.WriteLine("<" & cols(0).ToUpper.Replace(" ", "_") & ">" & xmlText(row(0)) & "</" & cols(0).ToUpper.Replace(" ", "_") & ">")
+                fWriter.WriteLine("<" & cols(1).ToUpper.Replace(" ", "_") & ">" & xmlText(row(1)) & "</" & cols(1).ToUpper.Replace(" ", "_") & ">")
+                fWriter.WriteLine("<" & cols(2).ToUpper.Replace(" ", "_") & ">" & xmlText(row(2)) & "</" & cols(2).ToUpper.Replace(" ", "_") & ">")
+                fWriter.WriteLine("<" & cols(3).ToUpper.Replace(" ", "_") & ">" & xmlText(row(3)) & "</" & cols(3).ToUpper.Replace(" ", "_") & ">")
+                fWriter.WriteLine("<" & cols(4).ToUpper.Replace(" ", "_") & ">" & xmlText(row(4)) & "</" & cols(4).ToUpper.Replace(" ", "_") & ">")
+                fWriter.WriteLine("<" & cols(5).ToUpper.Replace(" ", "_") & ">" & xmlText(row(5)) & "</" & cols(5).ToUpper.Replace(" ", "_") & ">")
                 fWriter.WriteLine("</LOG_ITEM>")
             Next
             fWriter.WriteLine("</METER_LOG>")
@@ -357,6 +358,12 @@ Public Class Meter
             fWriter.Close()
             fWriter.Dispose()
         Catch ex As Exception
+            ' The file is released even when a write failed. A second failure while closing
+            ' adds nothing to the report below.
+            Try
+                If fWriter IsNot Nothing Then fWriter.Close()
+            Catch
+            End Try
             log.log("Meter-(eX)", "Meter-1: Couldn't export logged data")
             log.log("Meter-(eX)", "Meter-2: " & ex.Message)
             info("Error Meter", "Error exporting data:" & vbCrLf & "- " & ex.Message)

@@ -53,15 +53,26 @@ Public Class LoggerTests
     End Sub
 
     <Fact>
+    Public Sub SetsOnOneAddressEachLogTheTelegram()
+        Exec("UPDATE Logger_object SET Enable = 'True', LogName = 'Temp copy', Address = '5/1/1', DPT = '9.001' WHERE ObjectName = 'DataPoint3'")
+        Start()
+        knx.write("5/1/1", dpt.toDPT("9.001", "22"), False)
+        Pump(Function() Logged().Length = 2)
+        Assert.Equal({"Temp copy", "5/1/1", "22 "}, Logged()(1))
+    End Sub
+
+    <Fact>
     Public Sub MenuShowsExportsAndDeletesTheData()
+        Exec("UPDATE Logger_object SET LogName = 'Temp <in & out>' WHERE ObjectName = 'DataPoint1'")
         Start()
         knx.write("5/1/1", dpt.toDPT("9.001", "22"), False)
         Pump(Function() Logged().Length = 1)
         Dim listed() As String = Nothing
-        Assert.Contains("<NAME>Temp</NAME>", MenuJobs(page, listed))
+        Dim exported As String = MenuJobs(page, listed)
+        Assert.Equal("Temp <in & out>", Xml.Linq.XDocument.Parse(exported).Root.Element("LOG_ITEM").Element("NAME").Value)
         Assert.Equal(3, listed.Length)
         Assert.Equal({"LogList1x", "Date|Time|Name|Address|Value"}, listed.Take(2))
-        Assert.EndsWith("|Temp|5/1/1|22 " & Chr(176) & "C", listed(2))
+        Assert.EndsWith("|Temp <in & out>|5/1/1|22 " & Chr(176) & "C", listed(2))
         Assert.Empty(Logged())
         Assert.Equal("", Member(page, "L_list").Text)
     End Sub
