@@ -119,6 +119,8 @@ Public Partial Class BuildingPortalSuite
             log.log("Sys-(eX)", "Sys-1: Error opening language support")
             info("Error initialising", "Error opening language support")
             Me.Close()
+            ' The close has already closed the database and KNX, so no page is loaded.
+            Exit Sub
         End Try
         'Initiera huvudformulär
         initForm()
@@ -317,10 +319,10 @@ Public Partial Class BuildingPortalSuite
                         tabArr.Add(obj)
                         Pan.Controls.Add(obj)
                         tabPara.Add(tab)
-                        ' The button number is tabNo, the index this page has just taken in
-                        ' tabArr. That lets homeBt_click pass it straight to jumpToTab.
-                        home.makeButton(tabNo, tab(0), tab(3), obj.getBtImage(1), obj.GetBtImage(2))
                         tabNo += 1
+                        ' The button number is tabNo - 1, the index this page has just taken in
+                        ' tabArr. That lets homeBt_click pass it straight to jumpToTab.
+                        home.makeButton(tabNo - 1, tab(0), tab(3), obj.getBtImage(1), obj.GetBtImage(2))
                         log.log("Sys", "Component found and loaded [" & tab(0) & "]")
                     Catch ex As Exception
                         info("Error", ex.Message)
@@ -550,7 +552,8 @@ Public Partial Class BuildingPortalSuite
         Pan.SetBounds(dx + 1 * zoom, dy + 80 * zoom, 382 * zoom, 215 * zoom)
 
         'Komponenter
-        tabArr(currentTab).zoomMe(zoom)
+        ' tabArr is empty when the database or the parameters failed to load.
+        If tabArr.Count > 0 Then tabArr(currentTab).zoomMe(zoom)
 
         'Knappar
         Bs_prev.SetBounds(dx + 309 * zoom, dy + 55 * zoom, 22 * zoom, 22 * zoom)
@@ -806,9 +809,9 @@ Public Partial Class BuildingPortalSuite
 
         Select Case zoom
             Case zoomE.Size1x
-                Dim about As New toolLib.About1x(pKey, l.word("About") & " BuildingPortalSuite", text, "v " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.MajorRevision & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.MinorRevision)
+                Dim about As New toolLib.About1x(pKey, l.word("About") & " BuildingPortalSuite", text, "v " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision)
             Case zoomE.Size2x
-                Dim about As New toolLib.About2x(pKey, l.word("About") & " BuildingPortalSuite", text, "v " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.MajorRevision & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.MinorRevision)
+                Dim about As New toolLib.About2x(pKey, l.word("About") & " BuildingPortalSuite", text, "v " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision)
         End Select
     End Sub
 #End Region
