@@ -14,16 +14,16 @@ Public Class gValue
 
         ' Set before the language check because the label includes the object name.
         L_0.Text = l.word("Show") & " " & l.word(objName).ToLower
+        ' Rain is bound to a 1-bit address, every other object to a 2-byte one.
+        If objName = "Rain" Then
+            Me.L_1.Text = l.word("Value") & " " & l.word("address") & " (1 bit)"
+        Else
+            Me.L_1.Text = l.word("Value") & " " & l.word("address") & " (2 byte)"
+        End If
         If l.getLang <> "English" Then
             Me.P_0a.Text = l.word("Yes")
             Me.P_0b.Text = l.word("No")
 
-            ' Rain is bound to a 1-bit address, every other object to a 2-byte one.
-            If objName = "Rain" Then
-                Me.L_1.Text = l.word("Value") & " " & l.word("address") & " (1 bit)"
-            Else
-                Me.L_1.Text = l.word("Value") & " " & l.word("address") & " (2 byte)"
-            End If
             adrArr(0) = l.word("Address input")
             adrArr(1) = l.word("Cancel")
 
