@@ -57,8 +57,8 @@ Public Class ColorWheel1x
         clPic.Dispose()
 
         'Marginsfarbe ausfiltern:
-        If (Not tColor.R = 40) And (Not tColor.G = 40) And (Not tColor.B = 40) Then
-            ' Reached only when no channel equals 40; otherwise the previous colour is kept.
+        If (Not tColor.R = 40) Or (Not tColor.G = 40) Or (Not tColor.B = 40) Then
+            ' Skipped only for the margin's grey, all channels 40, which keeps the previous colour.
             selectedColor = tColor
             L_color.BackColor = selectedColor
         End If
