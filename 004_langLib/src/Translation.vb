@@ -69,42 +69,44 @@ Public Class Translation
         langArr = New ArrayList
 
         Dim streamR As StreamReader = New StreamReader(appPath & "Language\LangSupport_" & lang & ".xml")
+        ' The file is closed even when a line cannot be read.
+        Try
+            While Not streamR.EndOfStream
+                Dim line, word, start As String
+                Dim endLang, loadInt As Integer
 
-        While Not streamR.EndOfStream
-            Dim line, word, start As String
-            Dim endLang, loadInt As Integer
+                word = ""
+                line = ""
 
-            word = ""
-            line = ""
+                start = streamR.ReadLine()
 
-            start = streamR.ReadLine()
+                ' An entry is read only when the English tag and the uppercased language tag sit on
+                ' the same line.
+                If start.StartsWith("<WORD><ENGLISH>") And start.Contains("<" + lang.ToUpper + ">") Then
 
-            ' An entry is read only when the English tag and the uppercased language tag sit on
-            ' the same line.
-            If start.StartsWith("<WORD><ENGLISH>") And start.Contains("<" + lang.ToUpper + ">") Then
+                    ' 9 is the length of "<ENGLISH>", so the English word starts right after the tag.
+                    loadInt = start.IndexOf("<ENGLISH>") + 9
+                    endLang = start.IndexOf("</ENGLISH>")
+                    word = start.Substring(loadInt, endLang - loadInt)
 
-                ' 9 is the length of "<ENGLISH>", so the English word starts right after the tag.
-                loadInt = start.IndexOf("<ENGLISH>") + 9
-                endLang = start.IndexOf("</ENGLISH>")
-                word = start.Substring(loadInt, endLang - loadInt)
+                    ' The opening tag "<" + name + ">" is two characters longer than the language
+                    ' name, so "<FRENCH>" skips 6 + 2 = 8 characters.
+                    loadInt = start.IndexOf("<" + lang.ToUpper + ">") + lang.Length + 2
+                    endLang = start.IndexOf("</" + lang.ToUpper + ">")
+                    line = start.Substring(loadInt, endLang - loadInt)
 
-                ' The opening tag "<" + name + ">" is two characters longer than the language
-                ' name, so "<FRENCH>" skips 6 + 2 = 8 characters.
-                loadInt = start.IndexOf("<" + lang.ToUpper + ">") + lang.Length + 2
-                endLang = start.IndexOf("</" + lang.ToUpper + ">")
-                line = start.Substring(loadInt, endLang - loadInt)
+                End If
 
-            End If
-
-            ' Both lists always grow together, so a word's index in refArr is its translation's
-            ' index in langArr.
-            If word <> "" And line <> "" Then
-                refArr.Add(word)
-                langArr.Add(line)
-            End If
-        End While
-
-        streamR.Close()
+                ' Both lists always grow together, so a word's index in refArr is its translation's
+                ' index in langArr.
+                If word <> "" And line <> "" Then
+                    refArr.Add(word)
+                    langArr.Add(line)
+                End If
+            End While
+        Finally
+            streamR.Close()
+        End Try
 
     End Sub
 
