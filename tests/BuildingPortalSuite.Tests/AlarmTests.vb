@@ -125,12 +125,13 @@ Public Class AlarmTests
         Start()
         Click(Member(page, "B_ack"))
         Assert.Empty(Active())
+        Dim checked As Boolean = Control.CheckForIllegalCrossThreadCalls
         Control.CheckForIllegalCrossThreadCalls = True
         Try
             CType(Member(page, "readTim"), Timers.Timer).Interval = 50
             Pump(Function() Shown() = "Door")
         Finally
-            Control.CheckForIllegalCrossThreadCalls = False
+            Control.CheckForIllegalCrossThreadCalls = checked
         End Try
     End Sub
 
