@@ -382,6 +382,11 @@ Public Class Alarm
         End If
     End Sub
 
+    Private Function xmlTag(ByVal title As String) As String
+        ' A translated column title as an element name: upper case, spaces as underscores.
+        Return title.ToUpper.Replace(" ", "_")
+    End Function
+
     Private Function xmlText(ByVal value As String) As String
         ' Replaces <, >, &, " and ' with entities so logged text cannot break the XML.
         Return System.Security.SecurityElement.Escape(value)
@@ -398,15 +403,15 @@ Public Class Alarm
 
             For Each row As String() In data
                 fStream.WriteLine("<LOG_ITEM>")
-                ' Tag names are the translated column titles in upper case, spaces as underscores.
-                ' They must be in the same order as the SELECT columns passed in data.
-                fStream.WriteLine("<" & cols(0).ToUpper.Replace(" ", "_") & ">" & xmlText(row(0)) & "</" & cols(0).ToUpper.Replace(" ", "_") & ">")
-                fStream.WriteLine("<" & cols(1).ToUpper.Replace(" ", "_") & ">" & xmlText(row(1)) & "</" & cols(1).ToUpper.Replace(" ", "_") & ">")
-                fStream.WriteLine("<" & cols(2).ToUpper.Replace(" ", "_") & ">" & xmlText(row(2)) & "</" & cols(2).ToUpper.Replace(" ", "_") & ">")
-                fStream.WriteLine("<" & cols(3).ToUpper.Replace(" ", "_") & ">" & xmlText(row(3)) & "</" & cols(3).ToUpper.Replace(" ", "_") & ">")
-                fStream.WriteLine("<" & cols(4).ToUpper.Replace(" ", "_") & ">" & xmlText(row(4)) & "</" & cols(4).ToUpper.Replace(" ", "_") & ">")
-                fStream.WriteLine("<" & cols(5).ToUpper.Replace(" ", "_") & ">" & xmlText(row(5)) & "</" & cols(5).ToUpper.Replace(" ", "_") & ">")
-                fStream.WriteLine("<" & cols(6).ToUpper.Replace(" ", "_") & ">" & xmlText(row(6)) & "</" & cols(6).ToUpper.Replace(" ", "_") & ">")
+                ' Tag names are the translated column titles, through xmlTag. They must be in the
+                ' same order as the SELECT columns passed in data.
+                fStream.WriteLine("<" & xmlTag(cols(0)) & ">" & xmlText(row(0)) & "</" & xmlTag(cols(0)) & ">")
+                fStream.WriteLine("<" & xmlTag(cols(1)) & ">" & xmlText(row(1)) & "</" & xmlTag(cols(1)) & ">")
+                fStream.WriteLine("<" & xmlTag(cols(2)) & ">" & xmlText(row(2)) & "</" & xmlTag(cols(2)) & ">")
+                fStream.WriteLine("<" & xmlTag(cols(3)) & ">" & xmlText(row(3)) & "</" & xmlTag(cols(3)) & ">")
+                fStream.WriteLine("<" & xmlTag(cols(4)) & ">" & xmlText(row(4)) & "</" & xmlTag(cols(4)) & ">")
+                fStream.WriteLine("<" & xmlTag(cols(5)) & ">" & xmlText(row(5)) & "</" & xmlTag(cols(5)) & ">")
+                fStream.WriteLine("<" & xmlTag(cols(6)) & ">" & xmlText(row(6)) & "</" & xmlTag(cols(6)) & ">")
                 fStream.WriteLine("</LOG_ITEM>")
             Next
 

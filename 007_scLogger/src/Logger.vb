@@ -191,14 +191,19 @@ Public Class Logger
         End If
     End Sub
 
+    Private Function xmlTag(ByVal title As String) As String
+        ' A translated column title as an element name: upper case, spaces as underscores.
+        Return title.ToUpper.Replace(" ", "_")
+    End Function
+
     Private Function xmlText(ByVal value As String) As String
         ' Replaces <, >, &, " and ' with entities so logged text cannot break the XML.
         Return System.Security.SecurityElement.Escape(value)
     End Function
 
     ''' <summary>
-    ''' cols must hold five names and every row at least five fields. The uppercased, translated
-    ''' column titles, spaces as underscores, become the element names.
+    ''' cols must hold five names and every row at least five fields. The translated column
+    ''' titles, through xmlTag, become the element names.
     ''' </summary>
     Private Sub exportDataXML(ByVal fileName As String, ByVal cols() As String, ByVal data As ArrayList)
         Dim stream As StreamWriter = Nothing
@@ -209,11 +214,11 @@ Public Class Logger
             stream.WriteLine("<LOGGER_LOG xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"">")
             For Each row As String() In data
                 stream.WriteLine("<LOG_ITEM>")
-                stream.WriteLine("<" & cols(0).ToUpper.Replace(" ", "_") & ">" & xmlText(row(0)) & "</" & cols(0).ToUpper.Replace(" ", "_") & ">")
-                stream.WriteLine("<" & cols(1).ToUpper.Replace(" ", "_") & ">" & xmlText(row(1)) & "</" & cols(1).ToUpper.Replace(" ", "_") & ">")
-                stream.WriteLine("<" & cols(2).ToUpper.Replace(" ", "_") & ">" & xmlText(row(2)) & "</" & cols(2).ToUpper.Replace(" ", "_") & ">")
-                stream.WriteLine("<" & cols(3).ToUpper.Replace(" ", "_") & ">" & xmlText(row(3)) & "</" & cols(3).ToUpper.Replace(" ", "_") & ">")
-                stream.WriteLine("<" & cols(4).ToUpper.Replace(" ", "_") & ">" & xmlText(row(4)) & "</" & cols(4).ToUpper.Replace(" ", "_") & ">")
+                stream.WriteLine("<" & xmlTag(cols(0)) & ">" & xmlText(row(0)) & "</" & xmlTag(cols(0)) & ">")
+                stream.WriteLine("<" & xmlTag(cols(1)) & ">" & xmlText(row(1)) & "</" & xmlTag(cols(1)) & ">")
+                stream.WriteLine("<" & xmlTag(cols(2)) & ">" & xmlText(row(2)) & "</" & xmlTag(cols(2)) & ">")
+                stream.WriteLine("<" & xmlTag(cols(3)) & ">" & xmlText(row(3)) & "</" & xmlTag(cols(3)) & ">")
+                stream.WriteLine("<" & xmlTag(cols(4)) & ">" & xmlText(row(4)) & "</" & xmlTag(cols(4)) & ">")
                 stream.WriteLine("</LOG_ITEM>")
             Next
             stream.WriteLine("</LOGGER_LOG>")

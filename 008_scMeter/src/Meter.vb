@@ -329,6 +329,11 @@ Public Class Meter
 #End Region
 
 #Region "Export data functions"
+    Private Function xmlTag(ByVal title As String) As String
+        ' A translated column title as an element name: upper case, spaces as underscores.
+        Return title.ToUpper.Replace(" ", "_")
+    End Function
+
     Private Function xmlText(ByVal value As String) As String
         ' Replaces <, >, &, " and ' with entities so logged text cannot break the XML.
         Return System.Security.SecurityElement.Escape(value)
@@ -345,12 +350,12 @@ Public Class Meter
             ' Each row needs six entries, which matches the six columns selected by the callers.
             For Each row() As String In data
                 fWriter.WriteLine("<LOG_ITEM>")
-                fWriter.WriteLine("<" & cols(0).ToUpper.Replace(" ", "_") & ">" & xmlText(row(0)) & "</" & cols(0).ToUpper.Replace(" ", "_") & ">")
-                fWriter.WriteLine("<" & cols(1).ToUpper.Replace(" ", "_") & ">" & xmlText(row(1)) & "</" & cols(1).ToUpper.Replace(" ", "_") & ">")
-                fWriter.WriteLine("<" & cols(2).ToUpper.Replace(" ", "_") & ">" & xmlText(row(2)) & "</" & cols(2).ToUpper.Replace(" ", "_") & ">")
-                fWriter.WriteLine("<" & cols(3).ToUpper.Replace(" ", "_") & ">" & xmlText(row(3)) & "</" & cols(3).ToUpper.Replace(" ", "_") & ">")
-                fWriter.WriteLine("<" & cols(4).ToUpper.Replace(" ", "_") & ">" & xmlText(row(4)) & "</" & cols(4).ToUpper.Replace(" ", "_") & ">")
-                fWriter.WriteLine("<" & cols(5).ToUpper.Replace(" ", "_") & ">" & xmlText(row(5)) & "</" & cols(5).ToUpper.Replace(" ", "_") & ">")
+                fWriter.WriteLine("<" & xmlTag(cols(0)) & ">" & xmlText(row(0)) & "</" & xmlTag(cols(0)) & ">")
+                fWriter.WriteLine("<" & xmlTag(cols(1)) & ">" & xmlText(row(1)) & "</" & xmlTag(cols(1)) & ">")
+                fWriter.WriteLine("<" & xmlTag(cols(2)) & ">" & xmlText(row(2)) & "</" & xmlTag(cols(2)) & ">")
+                fWriter.WriteLine("<" & xmlTag(cols(3)) & ">" & xmlText(row(3)) & "</" & xmlTag(cols(3)) & ">")
+                fWriter.WriteLine("<" & xmlTag(cols(4)) & ">" & xmlText(row(4)) & "</" & xmlTag(cols(4)) & ">")
+                fWriter.WriteLine("<" & xmlTag(cols(5)) & ">" & xmlText(row(5)) & "</" & xmlTag(cols(5)) & ">")
                 fWriter.WriteLine("</LOG_ITEM>")
             Next
             fWriter.WriteLine("</METER_LOG>")
