@@ -1,5 +1,5 @@
 Public Class log
-    Private appPath As String
+    Private dataPath As String
     Private filOut As IO.StreamWriter
     Private logNamn As String = ""
 
@@ -9,16 +9,15 @@ Public Class log
     ''' <summary>
     ''' Initializes a log-file
     ''' </summary>
-    ''' <param name="path">Application path</param>
+    ''' <param name="path">Data folder, ending with a path separator</param>
     ''' <param name="logFile">Log filename</param>
     ''' <remarks></remarks>
     Public Sub New(ByVal path As String, ByVal logFile As String)
-        appPath = path
+        dataPath = path
         logNamn = logFile
         Try
-            ' appPath must end with a path separator and the Logs folder must already exist; True
-            ' appends to an existing file.
-            filOut = New System.IO.StreamWriter(appPath & "Logs\" & logFile, True)
+            ' The Logs folder must already exist; True appends to an existing file.
+            filOut = New System.IO.StreamWriter(dataPath & "Logs\" & logFile, True)
             log("Sys", "- - - - - SESSION START - - - -")
         Catch ex As Exception
             Throw New Exception("|x| Log: Error opening logfile (e1001)" & vbNewLine & "- " & ex.Message)
@@ -58,7 +57,7 @@ Public Class log
             ' free for the reader.
             filOut.Flush()
             filOut.Close()
-            Dim filIn As New System.IO.StreamReader(appPath & "Logs\" & logNamn)
+            Dim filIn As New System.IO.StreamReader(dataPath & "Logs\" & logNamn)
             Do Until filIn.EndOfStream
                 returnLog.Add(filIn.ReadLine.Split(vbTab))
             Loop
@@ -68,7 +67,7 @@ Public Class log
         End Try
         ' Reopens in append mode so later entries go after the existing lines instead of
         ' overwriting the file.
-        filOut = New System.IO.StreamWriter(appPath & "Logs\" & logNamn, True)
+        filOut = New System.IO.StreamWriter(dataPath & "Logs\" & logNamn, True)
         Return returnLog
     End Function
     ''' <summary>
