@@ -3,7 +3,7 @@ Imports KNX_gateway
 Imports DPT_info
 
 Public Partial Class BuildingPortalSuite
-#Region "Fim program"
+#Region "Programdata"
     ''' <summary>
     ''' pKey is handed to the language library, the KNX driver, every plug-in and every dialog.
     ''' </summary>
@@ -208,11 +208,10 @@ Public Partial Class BuildingPortalSuite
     'Öppna KNX
     Private Sub openKNX()
         Try
-            Dim answer As String = ""
             knx = New KNX_gateway.KNX_connection
             ' The text returned by open is logged as it is. knxOpened is set only if open did not
             ' throw.
-            answer = knx.open(pKey, produktFamilj, produktVersion)
+            Dim answer As String = knx.open(pKey, produktFamilj, produktVersion)
             log.log("Sys", answer)
             knxOpened = True
             log.log("Sys", "KNX loaded ok")
@@ -300,9 +299,8 @@ Public Partial Class BuildingPortalSuite
             tabNo += 1
 
             'Load and initiate components
-            Dim tabs As ArrayList = New ArrayList
             ' Only enabled rows are loaded, and TabOrder sets the page order after home.
-            tabs = sql.getTable("SELECT TabName, Titel, HasMenu, Description FROM Tab WHERE Enabled = 'True' ORDER BY TabOrder ASC")
+            Dim tabs As ArrayList = sql.getTable("SELECT TabName, Titel, HasMenu, Description FROM Tab WHERE Enabled = 'True' ORDER BY TabOrder ASC")
             For Each tab In tabs
                 If checkTab(tab(0)) <> "MISSING" Then
                     Try
@@ -322,7 +320,7 @@ Public Partial Class BuildingPortalSuite
                         tabNo += 1
                         ' The button number is tabNo - 1, the index this page has just taken in
                         ' tabArr. That lets homeBt_click pass it straight to jumpToTab.
-                        home.makeButton(tabNo - 1, tab(0), tab(3), obj.getBtImage(1), obj.GetBtImage(2))
+                        home.makeButton(tabNo - 1, tab(0), tab(3), obj.getBtImage(1), obj.getBtImage(2))
                         log.log("Sys", "Component found and loaded [" & tab(0) & "]")
                     Catch ex As Exception
                         info("Error", ex.Message)
@@ -573,7 +571,7 @@ Public Partial Class BuildingPortalSuite
     ''' <summary>
     ''' Every close path, including a close from Load, runs HomeSuite_Close.
     ''' </summary>
-    Private Sub HomeiSuite_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub HomeSuite_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         HomeSuite_Close()
     End Sub
 
@@ -683,8 +681,7 @@ Public Partial Class BuildingPortalSuite
         End Select
         Try
             Dim cols() As String = {l.word("Date & time"), l.word("Source"), l.word("Log entry")}
-            Dim rows As ArrayList = New ArrayList
-            rows = log.getLog()
+            Dim rows As ArrayList = log.getLog()
             logInfo("BuildingPortalSuite " & l.word("log"), cols, rows)
         Catch ex As Exception
             info("Error log", "Error reading log: " & vbCrLf & "- " & ex.Message)
@@ -803,8 +800,7 @@ Public Partial Class BuildingPortalSuite
 
     Private Sub about()
         'About
-        Dim text As String = ""
-        text = l.word("BuildingPortalSuite is a product from") & " PeldeLor. "
+        Dim text As String = l.word("BuildingPortalSuite is a product from") & " PeldeLor. "
         text = text & l.word("More info at") & " www.galrimex.se."
 
         Select Case zoom
