@@ -1,6 +1,4 @@
 Imports System.IO
-Imports System.IO.StreamReader
-Imports System.IO.StreamWriter
 
 Public Class Translation
 
@@ -72,36 +70,36 @@ Public Class Translation
         ' The file is closed even when a line cannot be read.
         Try
             While Not streamR.EndOfStream
-                Dim line, word, start As String
-                Dim endLang, loadInt As Integer
+                Dim line, word, translated As String
+                Dim startAt, endAt As Integer
 
                 word = ""
-                line = ""
+                translated = ""
 
-                start = streamR.ReadLine()
+                line = streamR.ReadLine()
 
                 ' An entry is read only when the English tag and the uppercased language tag sit on
                 ' the same line.
-                If start.StartsWith("<WORD><ENGLISH>") And start.Contains("<" + lang.ToUpper + ">") Then
+                If line.StartsWith("<WORD><ENGLISH>") And line.Contains("<" + lang.ToUpper + ">") Then
 
                     ' 9 is the length of "<ENGLISH>", so the English word starts right after the tag.
-                    loadInt = start.IndexOf("<ENGLISH>") + 9
-                    endLang = start.IndexOf("</ENGLISH>")
-                    word = start.Substring(loadInt, endLang - loadInt)
+                    startAt = line.IndexOf("<ENGLISH>") + 9
+                    endAt = line.IndexOf("</ENGLISH>")
+                    word = line.Substring(startAt, endAt - startAt)
 
                     ' The opening tag "<" + name + ">" is two characters longer than the language
                     ' name, so "<FRENCH>" skips 6 + 2 = 8 characters.
-                    loadInt = start.IndexOf("<" + lang.ToUpper + ">") + lang.Length + 2
-                    endLang = start.IndexOf("</" + lang.ToUpper + ">")
-                    line = start.Substring(loadInt, endLang - loadInt)
+                    startAt = line.IndexOf("<" + lang.ToUpper + ">") + lang.Length + 2
+                    endAt = line.IndexOf("</" + lang.ToUpper + ">")
+                    translated = line.Substring(startAt, endAt - startAt)
 
                 End If
 
                 ' Both lists always grow together, so a word's index in refArr is its translation's
                 ' index in langArr.
-                If word <> "" And line <> "" Then
+                If word <> "" And translated <> "" Then
                     refArr.Add(word)
-                    langArr.Add(line)
+                    langArr.Add(translated)
                 End If
             End While
         Finally
