@@ -33,7 +33,7 @@ Public Class Alarm
 
     Private dataloaded As Boolean = False
 
-    'Alarm paramters
+    'Alarm parameters
     Private alarmSets As ArrayList
     ''' <summary>
     ''' Ordered with all class A entries first, then B, then C, and the newest first within each
@@ -60,12 +60,12 @@ Public Class Alarm
     ''' <summary>
     ''' Interval in milliseconds for repeating the class A sound while any class A alarm is active.
     ''' </summary>
-    Private aTimInt As Integer = CInt("2000")
+    Private aTimInt As Integer = 2000
     Private WithEvents readTim As Timers.Timer
     ''' <summary>
     ''' Interval in milliseconds (ten minutes) for polling the inactive alarm addresses again.
     ''' </summary>
-    Private readTimInt As Integer = CInt("600000")
+    Private readTimInt As Integer = 600000
 
     'Event raising for parent
     Public Event tabEvent(ByVal tab As String, ByVal key As String, ByVal no As Integer)
@@ -305,8 +305,7 @@ Public Class Alarm
     Private Sub getParameters()
         Try
             alarmSets = New ArrayList
-            Dim data As New ArrayList
-            data = sql.getTable("SELECT * FROM Alarm_object WHERE Enable = 'True' ORDER BY ObjectName ASC")
+            Dim data As ArrayList = sql.getTable("SELECT * FROM Alarm_object WHERE Enable = 'True' ORDER BY ObjectName ASC")
 
             For Each row As String() In data
                 ' Enabled rows past the restriction count are ignored.
@@ -809,20 +808,20 @@ Public Class Alarm
 
             Case "DELETE DATA"
 
-                Dim showDia As Boolean = False
+                Dim confirmed As Boolean = False
 
                 Select Case zoom
                     Case 1
                         Dim popup As New Confirm1x(pKey, l.word("Confirm delete"), l.word("Do you want to delete all data?"), l.word("Cancel"), l.word("Ok"))
                         ' Data is deleted only if the dialog result is OK. Any other result leaves
                         ' the log untouched.
-                        If popup.DialogResult = DialogResult.OK Then showDia = True
+                        If popup.DialogResult = DialogResult.OK Then confirmed = True
                     Case 2
                         Dim popup As New Confirm2x(pKey, l.word("Confirm delete"), l.word("Do you want to delete all data?"), l.word("Cancel"), l.word("Ok"))
-                        If popup.DialogResult = DialogResult.OK Then showDia = True
+                        If popup.DialogResult = DialogResult.OK Then confirmed = True
                 End Select
 
-                If showDia Then
+                If confirmed Then
                     sql.deleteRow("DELETE * FROM Alarm_data")
                     ' The on-screen list is reset along with the table, so logData starts counting
                     ' entries from zero again.

@@ -97,7 +97,7 @@ Public Class AlarmConfig
 
     End Sub
 
-    Public Sub hideMe() 'when page is cloesed
+    Public Sub hideMe() 'when page is closed
 
         ' -1 saves whichever group is currently shown.
         updateSettings(-1)
@@ -128,7 +128,7 @@ Public Class AlarmConfig
 
     End Function
 
-    '---------------------------------------------------------------------------------------------- Informatiom:
+    '---------------------------------------------------------------------------------------------- Information:
 
     Private Sub info(ByVal titel As String, ByVal text As String) 'dialog with message
 
@@ -250,7 +250,6 @@ Public Class AlarmConfig
             Dim y As Integer = 0
             Dim group As Integer = 0
 
-            Dim l1 As Label = New Label
             Dim gSet As Object
 
             makeLabel(group, l.word("General"), y)
@@ -284,7 +283,6 @@ Public Class AlarmConfig
                 End If
 
             Next
-            l1 = Nothing
             gSet = Nothing
 
 

@@ -12,7 +12,7 @@ Public Class cMenu
     ''' </summary>
     Public Event MenuEvent(ByVal key As String)
 
-#Region "public metodes"
+#Region "public methods"
     Public Sub init()
         M_show.BackgroundImage = My.Resources.Knapp80x22_std
         M_export.BackgroundImage = My.Resources.Knapp80x22_std
@@ -69,7 +69,7 @@ Public Class cMenu
     ''' sender is Object, so BackgroundImage is resolved at run time. This works only for the three
     ''' labels wired here.
     ''' </summary>
-    Private Sub B_ack_Over(ByVal sender As Object, ByVal e As System.EventArgs) Handles M_show.MouseEnter, M_export.MouseEnter, M_delete.MouseEnter
+    Private Sub M_Over(ByVal sender As Object, ByVal e As System.EventArgs) Handles M_show.MouseEnter, M_export.MouseEnter, M_delete.MouseEnter
         Select Case zoom
             Case 1
                 sender.BackgroundImage = My.Resources.Knapp80x22_over
@@ -78,7 +78,7 @@ Public Class cMenu
         End Select
     End Sub
 
-    Private Sub B_ack_Out(ByVal sender As Object, ByVal e As System.EventArgs) Handles M_show.MouseLeave, M_export.MouseLeave, M_delete.MouseLeave
+    Private Sub M_Out(ByVal sender As Object, ByVal e As System.EventArgs) Handles M_show.MouseLeave, M_export.MouseLeave, M_delete.MouseLeave
         Select Case zoom
             Case 1
                 sender.BackgroundImage = My.Resources.Knapp80x22_std
@@ -87,7 +87,7 @@ Public Class cMenu
         End Select
     End Sub
 
-    Private Sub B_ack_Down(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles M_show.MouseDown, M_export.MouseDown, M_delete.MouseDown
+    Private Sub M_Down(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles M_show.MouseDown, M_export.MouseDown, M_delete.MouseDown
         Select Case zoom
             Case 1
                 sender.BackgroundImage = My.Resources.Knapp80x22_down
