@@ -268,14 +268,14 @@ Public Class AlarmConfig
 
             ' Sorts on the number after the five letters of "Alarm", so Alarm10 follows Alarm9
             ' instead of Alarm1.
-            Dim obj As ArrayList = sql.getTable("SELECT ObjectName FROM Alarm_object WHERE ObjectName LIKE 'Alarm%' ORDER BY CINT(MID(ObjectName, 6)) ASC")
+            Dim rows As ArrayList = sql.getTable("SELECT ObjectName FROM Alarm_object WHERE ObjectName LIKE 'Alarm%' ORDER BY CINT(MID(ObjectName, 6)) ASC")
 
-            For Each obj1() As String In obj
+            For Each row() As String In rows
                 ' The limit is raised by 2 for the General and Audio entries; records beyond it
                 ' get no label or panel.
                 If setArr.Count < (restriction + 2) Then
-                    makeLabel(group, l.word("Alarm") & " " & obj1(0).Replace("Alarm", ""), y)
-                    gSet = New gAlarm(obj1(0), l)
+                    makeLabel(group, l.word("Alarm") & " " & row(0).Replace("Alarm", ""), y)
+                    gSet = New gAlarm(row(0), l)
                     setArr.Add(gSet)
                     Pan_set.Controls.Add(gSet)
                     y += 22

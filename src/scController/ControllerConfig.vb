@@ -232,10 +232,10 @@ Public Class ControllerConfig
             buttonIndex = buttonIndex + 1
             ' MID from character 7 strips "Button" so the sort is numeric, putting Button10 after
             ' Button9.
-            Dim tmpTable As ArrayList = sql.getTable("SELECT ObjectName FROM Controller_object WHERE ObjectName LIKE 'Button%' ORDER BY CINT(MID(ObjectName, 7)) ASC")
+            Dim rows As ArrayList = sql.getTable("SELECT ObjectName FROM Controller_object WHERE ObjectName LIKE 'Button%' ORDER BY CINT(MID(ObjectName, 7)) ASC")
             Dim page As Integer = 1
             Dim knap As Integer = 1
-            For Each row As String() In tmpTable
+            For Each row As String() In rows
 
                 ' Five fixed groups come first, so at most restriction buttons are added and
                 ' further rows are ignored.

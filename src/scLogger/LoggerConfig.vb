@@ -50,9 +50,9 @@ Public Class LoggerConfig
     Private Sub checkRestriction()
         Dim loggerInfo As New LoggerInfo
         restriction = loggerInfo.getRestriction
-        Dim radNr As String() = sql.getRow("SELECT COUNT(ObjectName) AS ant FROM Logger_object")
+        Dim rows As String() = sql.getRow("SELECT COUNT(ObjectName) AS ant FROM Logger_object")
 
-        Dim nr As Integer = radNr(0)
+        Dim nr As Integer = rows(0)
         If restriction > nr Then
             For n As Integer = nr + 1 To restriction
                 sql.addRow("INSERT INTO Logger_object (ObjectName, Enable, LogName, Address, DPT, Unit) VALUES ('DataPoint" & n & "', 'False', '', '', '1.001', '')")
@@ -183,14 +183,14 @@ Public Class LoggerConfig
             Dim gNr As Integer = 0
 
             ' MID from position 10 skips "DataPoint" and sorts by the number.
-            Dim radNr As ArrayList = sql.getTable("SELECT ObjectName FROM Logger_object WHERE ObjectName LIKE 'DataPoint%' ORDER BY CINT(MID(ObjectName, 10)) ASC")
+            Dim rows As ArrayList = sql.getTable("SELECT ObjectName FROM Logger_object WHERE ObjectName LIKE 'DataPoint%' ORDER BY CINT(MID(ObjectName, 10)) ASC")
 
-            For Each X As String() In radNr
+            For Each row As String() In rows
                 ' Caps the list at "restriction" data points and skips any rows beyond it.
                 If setArr.Count < restriction Then
-                    Call makeLabel(gNr, l.word("DataPoint") & " " & X(0).Replace("DataPoint", ""), nr)
+                    Call makeLabel(gNr, l.word("DataPoint") & " " & row(0).Replace("DataPoint", ""), nr)
 
-                    Dim setX As New gLogValue(X(0), l)
+                    Dim setX As New gLogValue(row(0), l)
                     setArr.Add(setX)
                     Pan_set.Controls.Add(setX)
 

@@ -47,9 +47,9 @@ Public Class MeterConfig
     Private Sub checkRestriction()
         Dim meterInfo As New MeterInfo
         restriction = meterInfo.getRestriction
-        Dim radNr As String() = sql.getRow("SELECT COUNT(ObjectName) AS ant FROM Meter_object")
+        Dim rows As String() = sql.getRow("SELECT COUNT(ObjectName) AS ant FROM Meter_object")
 
-        Dim nr As Integer = radNr(0)
+        Dim nr As Integer = rows(0)
         ' New rows continue numbering from the row count, e.g. 3 rows and a limit of 5 adds Meter4
         ' and Meter5. This matches only if existing names run Meter1..MeterN.
         If restriction > nr Then
@@ -192,7 +192,6 @@ Public Class MeterConfig
 
             Dim nr As Integer = 0
             Dim gNr As Integer = 0
-            Dim l1 As New Label
 
             '1. Group menu - add labels
             Call makeLabel(gNr, l.word("General"), nr)
@@ -208,16 +207,16 @@ Public Class MeterConfig
 
             ' MID from position 6 skips "Meter" and sorts by the number, so Meter10 comes after
             ' Meter9 instead of after Meter1.
-            Dim radNr As ArrayList = sql.getTable("SELECT ObjectName FROM Meter_object WHERE ObjectName LIKE 'Meter%' ORDER BY CINT(MID(ObjectName, 6)) ASC")
+            Dim rows As ArrayList = sql.getTable("SELECT ObjectName FROM Meter_object WHERE ObjectName LIKE 'Meter%' ORDER BY CINT(MID(ObjectName, 6)) ASC")
 
 
-            For Each X As String() In radNr
+            For Each row As String() In rows
                 ' setArr holds the general group plus one entry per meter, so this caps the list
                 ' at "restriction" meters and skips any rows beyond it.
                 If setArr.Count < restriction + 1 Then
-                    Call makeLabel(gNr, l.word("Meter") & " " & X(0).Replace("Meter", ""), nr)
+                    Call makeLabel(gNr, l.word("Meter") & " " & row(0).Replace("Meter", ""), nr)
 
-                    Dim setX As New gMeter(X(0), l)
+                    Dim setX As New gMeter(row(0), l)
                     setArr.Add(setX)
                     Pan_set.Controls.Add(setX)
 
@@ -226,7 +225,6 @@ Public Class MeterConfig
                     gNr = gNr + 1
                 End If
             Next
-            l1 = Nothing
             s1 = Nothing
 
 
