@@ -1,5 +1,5 @@
 Public Class Controller
-#Region "Category"
+#Region "Fields"
     ''' <summary>
     ''' init must be given this key, and the info dialogs receive it too.
     ''' </summary>
@@ -79,7 +79,7 @@ Public Class Controller
         Dim res As String() = sql.getRow("SELECT COUNT(ObjectName) AS ant FROM Controller_object")
         ' The four weather rows (Temperature, Wind, Light, Rain) share this table, so they are
         ' subtracted; 14 rows means 10 buttons.
-        Dim antObjekt As Integer = CDbl(res(0)) - 4
+        Dim antObjekt As Integer = CInt(res(0)) - 4
 
         'Make sure all buttons exist
         If restriction > antObjekt Then
@@ -152,7 +152,7 @@ Public Class Controller
     End Function
 
     Private Sub getParameters()
-        'Get parameteres from db
+        'Get parameters from db
         Try
             'WS
             wsArr = New ArrayList
@@ -165,10 +165,9 @@ Public Class Controller
 
             'Controls
             controlsPara = New ArrayList
-            Dim buttonRows As New ArrayList
             ' MID from position 7 skips "Button" and CINT sorts numerically, so Button10 follows
             ' Button9 rather than Button1.
-            buttonRows = sql.getTable("SELECT * FROM Controller_object WHERE ObjectName LIKE 'Button%' ORDER BY CINT(MID(ObjectName, 7)) ASC")
+            Dim buttonRows As ArrayList = sql.getTable("SELECT * FROM Controller_object WHERE ObjectName LIKE 'Button%' ORDER BY CINT(MID(ObjectName, 7)) ASC")
 
             For Each k As String() In buttonRows
                 ' Rows beyond the restriction are ignored; a restriction of 0 loads no controls.
@@ -229,14 +228,14 @@ Public Class Controller
         'Root panel for controls will be as large as needed to handle all pages (Y-scroll)
         P_controls.SetBounds(0, 0, 382, 140 * pageCount)
 
-        'Loop trough the pages of controls
+        'Loop through the pages of controls
         For i = 0 To pageCount - 1
 
             'The last page might not have 10 controls, adjust according to ant controls taken
             Dim controlCount As Integer
             ' Last page: 23 - 2 * 10 = 3 controls.
             If i = pageCount - 1 Then
-                'Adjust contols pr page according to left cotrols on last page
+                'Adjust controls per page according to the controls left on the last page
                 controlCount = antControls - (i * 10)
             Else
                 controlCount = 10
@@ -420,7 +419,7 @@ Public Class Controller
             info("Error Controller", "Error sending data to KNX:" & vbCrLf & "- " & ex.Message)
         End Try
     End Sub
-    Private Function KNX_read(ByVal addressOut As String, ByVal dptOut As String)
+    Private Function KNX_read(ByVal addressOut As String, ByVal dptOut As String) As Object
         Dim retur As Object
 
         Try

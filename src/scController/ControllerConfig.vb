@@ -45,9 +45,9 @@ Public Class ControllerConfig
     End Sub
 
     Private Sub checkRestriction()
-        Dim getRestriction As New ControllerInfo
+        Dim ci As New ControllerInfo
 
-        restriction = getRestriction.getRestriction()
+        restriction = ci.getRestriction()
         Dim antRow() As String = sql.getRow("SELECT COUNT(ObjectName) AS ant FROM Controller_object")
 
         ' Subtracts the four fixed rows (Temperature, Light, Wind, Rain), leaving the button

@@ -1,6 +1,5 @@
 Imports KNX_gateway
 Imports DPT_info
-Imports System.Timers
 
 ''' <summary>
 ''' Button showing an RGB light's colour in a thin strip under its label. Clicking opens a colour
@@ -183,7 +182,7 @@ Public Class cBRGBcontrol
 
 #Region "KNX In-Out"
     ' ********************************************************************************************************************
-    '   Handle KNX eventy
+    '   Handle KNX event
     ' ********************************************************************************************************************
     Private Sub KNX_event(ByVal address As String, ByVal data As Object) Handles knx.KNX_event
         ' Only the first matching channel is updated, so an address listed for several channels

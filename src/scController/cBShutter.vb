@@ -48,7 +48,7 @@ Public Class cBShutter
 
     'Triggar pekar mottagaren
     Private Sub Bt_click(sender As Object, e As EventArgs) Handles B_up.Click, B_down.Click
-        Dim btn As Label = CType(sender, Label)
+        Dim btn As Label = sender
 
         'Snabb hantering av status.
         Select Case zoom

@@ -1,4 +1,3 @@
-Imports System.Windows.Forms
 Imports langLib
 Imports TB_sql
 

@@ -1,7 +1,5 @@
 Option Strict On
 
-Imports System.Windows.Forms
-
 Public Class gGeneral
 
     Public Sub New(ByVal l As langLib.Translation)

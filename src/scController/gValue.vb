@@ -1,5 +1,4 @@
 Option Strict On
-Imports System.Windows.Forms
 
 Public Class gValue
 
