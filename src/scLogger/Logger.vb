@@ -147,11 +147,10 @@ Public Class Logger
     Private Sub getParameters()
         Try
             loggerSets = New ArrayList
-            Dim settings As New ArrayList
             ' MID from position 10 takes the number after "DataPoint", so rows sort numerically
             ' and DataPoint2 comes before DataPoint10. A name that does not convert lands in the
             ' Catch and leaves dataloaded False.
-            settings = sql.getTable("SELECT * FROM Logger_object WHERE Enable = 'True' ORDER BY CINT(MID(ObjectName, 10)) ASC")
+            Dim settings As ArrayList = sql.getTable("SELECT * FROM Logger_object WHERE Enable = 'True' ORDER BY CINT(MID(ObjectName, 10)) ASC")
             For Each row As String() In settings
                 ' Only the lowest-numbered enabled sets up to restriction are monitored.
                 If loggerSets.Count < restriction Then
@@ -284,13 +283,12 @@ Public Class Logger
                 Dim titels() As String = {l.word("Date"), l.word("Time"), l.word("Name"), l.word("Address"), l.word("Value")}
                 Dim logList As toolLib.LogList1x
                 Dim logList2 As toolLib.LogList2x
-                ' Integer zoom is compared against string cases, and a value other than 1 or 2
-                ' opens nothing.
+                ' A zoom other than 1 or 2 opens nothing.
                 Select Case zoom
-                    Case "1"
-                        logList = New toolLib.LogList1x(pKey, l.word("Logger log"), titels, CType(sql.getTable("SELECT LogDate, LogTime, LogName, Address, LogValue FROM Logger_data ORDER BY ObjectID ASC"), ArrayList))
-                    Case "2"
-                        logList2 = New toolLib.LogList2x(pKey, l.word("Logger log"), titels, CType(sql.getTable("SELECT LogDate, LogTime, LogName, Address, LogValue FROM Logger_data ORDER BY ObjectID ASC"), ArrayList))
+                    Case 1
+                        logList = New toolLib.LogList1x(pKey, l.word("Logger log"), titels, sql.getTable("SELECT LogDate, LogTime, LogName, Address, LogValue FROM Logger_data ORDER BY ObjectID ASC"))
+                    Case 2
+                        logList2 = New toolLib.LogList2x(pKey, l.word("Logger log"), titels, sql.getTable("SELECT LogDate, LogTime, LogName, Address, LogValue FROM Logger_data ORDER BY ObjectID ASC"))
                 End Select
             Case "EXPORT DATA"
                 SaveFilePath.Title = l.word("Export logged values")
@@ -303,10 +301,10 @@ Public Class Logger
             Case "DELETE DATA"
                 Dim canDel As Boolean = False
                 Select Case zoom
-                    Case "1"
+                    Case 1
                         Dim confirm As New toolLib.Confirm1x(pKey, l.word("Confirm delete"), l.word("Do you want to delete all data?"), l.word("Cancel"), l.word("Ok"))
                         If confirm.DialogResult = Windows.Forms.DialogResult.OK Then canDel = True
-                    Case "2"
+                    Case 2
                         Dim confirm As New toolLib.Confirm2x(pKey, l.word("Confirm delete"), l.word("Do you want to delete all data?"), l.word("Cancel"), l.word("Ok"))
                         If confirm.DialogResult = Windows.Forms.DialogResult.OK Then canDel = True
                 End Select

@@ -3,7 +3,7 @@ Imports langLib
 
 Public Class gLogValue
 
-# Region "Control 0: Value name"
+# Region "Fields"
 
     ''' <summary>
     ''' Selects the database row in the WHERE clause of getSQLUpdate.
