@@ -276,11 +276,10 @@ Public Class Meter
     Private Sub getParameters()
         Try
             meterSets = New ArrayList
-            Dim rows As New ArrayList
             ' "Meter" has five letters, so MID from position 6 yields the meter number and rows
             ' sort numerically, e.g. "Meter10" after "Meter9". This relies on the ObjectName
             ' pattern seeded in checkRestriction.
-            rows = sql.getTable("SELECT * FROM Meter_object WHERE Enable = 'True' ORDER BY CINT(MID(ObjectName, 6)) ASC")
+            Dim rows As ArrayList = sql.getTable("SELECT * FROM Meter_object WHERE Enable = 'True' ORDER BY CINT(MID(ObjectName, 6)) ASC")
             For Each row() As String In rows
                 ' Only the first restriction enabled meters in that order are kept; any further
                 ' enabled rows are ignored.
@@ -503,10 +502,10 @@ Public Class Meter
             Case "SHOW DATA"
                 Dim cols() As String = {l.word("Date"), l.word("Time"), l.word("Type"), l.word("Name"), l.word("Address"), l.word("Value")}
                 Select Case zoom
-                    Case "1"
-                        Dim exportList As New LogList1x(pKey, l.word("Meter log"), cols, sql.getTable("SELECT LogDate, LogTime, LogType, MeterName, Address, LogValue FROM Meter_data ORDER BY ObjectID ASC"))
-                    Case "2"
-                        Dim exportList As New LogList2x(pKey, l.word("Meter log"), cols, sql.getTable("SELECT LogDate, LogTime, LogType, MeterName, Address, LogValue FROM Meter_data ORDER BY ObjectID ASC"))
+                    Case 1
+                        Dim logList As New LogList1x(pKey, l.word("Meter log"), cols, sql.getTable("SELECT LogDate, LogTime, LogType, MeterName, Address, LogValue FROM Meter_data ORDER BY ObjectID ASC"))
+                    Case 2
+                        Dim logList As New LogList2x(pKey, l.word("Meter log"), cols, sql.getTable("SELECT LogDate, LogTime, LogType, MeterName, Address, LogValue FROM Meter_data ORDER BY ObjectID ASC"))
                 End Select
             Case "EXPORT DATA"
                 SaveFilePath.Title = l.word("Export meter log")
@@ -519,12 +518,12 @@ Public Class Meter
             Case "DELETE DATA"
                 Dim isDelete As Boolean = False
                 Select Case zoom
-                    Case "1"
+                    Case 1
                         Dim delConf As New Confirm1x(pKey, l.word("Confirm delete"), l.word("Do you want to delete all data?"), l.word("Cancel"), l.word("Ok"))
                         If delConf.DialogResult = DialogResult.OK Then
                             isDelete = True
                         End If
-                    Case "2"
+                    Case 2
                         Dim delConf As New Confirm2x(pKey, l.word("Confirm delete"), l.word("Do you want to delete all data?"), l.word("Cancel"), l.word("Ok"))
                         If delConf.DialogResult = DialogResult.OK Then
                             isDelete = True
