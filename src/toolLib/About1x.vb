@@ -1,6 +1,3 @@
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Printing
-
 Public Class About1x
     Private pKey As String = "softDesk"
 

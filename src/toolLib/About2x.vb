@@ -1,6 +1,3 @@
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Printing
-
 Public Class About2x
     Private pKey As String = "softDesk"
 

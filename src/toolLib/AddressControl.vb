@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 Public Class AddressControl
     Dim pKey As String = "softDesk"
     Dim moveStatus As Boolean
@@ -19,7 +17,7 @@ Public Class AddressControl
             L_titel.Text = titel
             B_cancel.Text = bName
             maxAdr = max
-            If data <> "" And data <> "" Then
+            If data <> "" Then
                 ' Spaces are stripped so entries like "1/2/3" match the form B_add_Click builds
                 ' and its duplicate check finds them.
                 data = data.Replace(" ", "")

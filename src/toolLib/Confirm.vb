@@ -53,13 +53,11 @@ Public Class Confirm1x
 #Region " Sub-Funktionen "
 
     ''' <summary>
-    ''' Shared by both buttons. The cast holds because only the two Label buttons are wired to these
-    ''' handlers.
+    ''' Shared by both buttons; only the two Label buttons are wired to these handlers.
     ''' </summary>
     Private Sub B_over(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_cancel.MouseEnter, B_ok.MouseEnter
 
-        Dim b_temp As Label = CType(sender, Label)
-        b_temp.Image = My.Resources.Knapp60x22_over
+        sender.Image = My.Resources.Knapp60x22_over
 
     End Sub
 
@@ -68,15 +66,13 @@ Public Class Confirm1x
     ''' </summary>
     Private Sub B_down(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles B_cancel.MouseDown, B_ok.MouseDown
 
-        Dim b_temp As Label = CType(sender, Label)
-        b_temp.Image = My.Resources.Knapp60x22_down
+        sender.Image = My.Resources.Knapp60x22_down
 
     End Sub
 
     Private Sub B_out(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_cancel.MouseLeave, B_ok.MouseLeave
 
-        Dim b_temp As Label = CType(sender, Label)
-        b_temp.Image = My.Resources.Knapp60x22_std
+        sender.Image = My.Resources.Knapp60x22_std
 
     End Sub
 
@@ -188,22 +184,19 @@ Public Class Confirm2x
     ''' </summary>
     Private Sub B_over(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_cancel.MouseEnter, B_ok.MouseEnter
 
-        Dim b_temp As Label = CType(sender, Label)
-        b_temp.Image = My.Resources.Knapp120x44_over
+        sender.Image = My.Resources.Knapp120x44_over
 
     End Sub
 
     Private Sub B_down(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles B_cancel.MouseDown, B_ok.MouseDown
 
-        Dim b_temp As Label = CType(sender, Label)
-        b_temp.Image = My.Resources.Knapp120x44_down
+        sender.Image = My.Resources.Knapp120x44_down
 
     End Sub
 
     Private Sub B_out(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_cancel.MouseLeave, B_ok.MouseLeave
 
-        Dim b_temp As Label = CType(sender, Label)
-        b_temp.Image = My.Resources.Knapp120x44_std
+        sender.Image = My.Resources.Knapp120x44_std
 
     End Sub
 
