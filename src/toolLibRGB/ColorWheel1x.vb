@@ -3,8 +3,8 @@ Public Class ColorWheel1x
     Private pKey As String = "softDesk"
     'dim's: (wird mittels Schlüssel über den Konstruktor festgelegt)
     Dim moveStatus As Boolean
-    Dim moveX As Int32 = 0
-    Dim moveY As Int32 = 0
+    Dim moveX As Integer = 0
+    Dim moveY As Integer = 0
     Dim selectedColor = Color.Transparent
     ''' <summary>
     ''' Shows the dialog modally from inside the constructor, so it returns only after OK or Cancel.
@@ -66,16 +66,13 @@ Public Class ColorWheel1x
     End Sub
 
     Private Sub B_over(ByVal sender As Object, ByVal e As EventArgs) Handles B_ok.MouseEnter, B_cancel.MouseEnter
-        Dim lBut As Label = CType(sender, Label)
-        lBut.Image = My.Resources.Knapp60x22_over
+        sender.Image = My.Resources.Knapp60x22_over
     End Sub
     Private Sub B_down(ByVal sender As Object, ByVal e As MouseEventArgs) Handles B_ok.MouseDown, B_cancel.MouseDown
-        Dim lBut As Label = CType(sender, Label)
-        lBut.Image = My.Resources.Knapp60x22_down
+        sender.Image = My.Resources.Knapp60x22_down
     End Sub
     Private Sub B_out(ByVal sender As Object, ByVal e As EventArgs) Handles B_ok.MouseLeave, B_cancel.MouseLeave
-        Dim lBut As Label = CType(sender, Label)
-        lBut.Image = My.Resources.Knapp60x22_std
+        sender.Image = My.Resources.Knapp60x22_std
     End Sub
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_ok.Click
         DialogResult = Windows.Forms.DialogResult.OK

@@ -80,22 +80,19 @@ Public Class ColorWheel2x
 
     Private Sub B_over(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_cancel.MouseEnter, B_ok.MouseEnter
 
-        Dim btn As Label = CType(sender, Label)
-        btn.Image = My.Resources.Knapp120x44_over
+        sender.Image = My.Resources.Knapp120x44_over
 
     End Sub
 
     Private Sub B_down(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles B_cancel.MouseDown, B_ok.MouseDown
 
-        Dim btn As Label = CType(sender, Label)
-        btn.Image = My.Resources.Knapp120x44_down
+        sender.Image = My.Resources.Knapp120x44_down
 
     End Sub
 
     Private Sub B_out(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_cancel.MouseLeave, B_ok.MouseLeave
 
-        Dim btn As Label = CType(sender, Label)
-        btn.Image = My.Resources.Knapp120x44_std
+        sender.Image = My.Resources.Knapp120x44_std
 
     End Sub
 
