@@ -141,9 +141,9 @@ Public Class cBRGBcontrol
                     setState(stateR, stateG, stateB)
                     ' Three separate writes, one per channel, each to the first address of that
                     ' channel's list.
-                    KNX_send(adrRSend, "5.004", CStr(stateR))
-                    KNX_send(adrGSend, "5.004", CStr(stateG))
-                    KNX_send(adrBSend, "5.004", CStr(stateB))
+                    KNX_send(adrRSend, "5.004", stateR)
+                    KNX_send(adrGSend, "5.004", stateG)
+                    KNX_send(adrBSend, "5.004", stateB)
                 End If
 
             Case 2
@@ -154,9 +154,9 @@ Public Class cBRGBcontrol
                     stateG = selectedColor.G
                     stateB = selectedColor.B
                     setState(stateR, stateG, stateB)
-                    KNX_send(adrRSend, "5.004", CStr(stateR))
-                    KNX_send(adrGSend, "5.004", CStr(stateG))
-                    KNX_send(adrBSend, "5.004", CStr(stateB))
+                    KNX_send(adrRSend, "5.004", stateR)
+                    KNX_send(adrGSend, "5.004", stateG)
+                    KNX_send(adrBSend, "5.004", stateB)
                 End If
         End Select
     End Sub
