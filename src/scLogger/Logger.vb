@@ -246,11 +246,11 @@ Public Class Logger
         For n As Integer = 0 To loggerSets.Count - 1
             If address = loggerSets(n).address Then
                 ' data stays the raw telegram for the next set on the same address.
-                Dim value As Object = dpt.fromDPT(CStr(loggerSets(n).DPT), data, False)
+                Dim value As String = dpt.fromDPT(loggerSets(n).DPT, data, False)
                 Dim cb As New logDataCallback(AddressOf logData)
                 ' Invoke runs logData on the thread that owns this control's handle, which the
                 ' L_list update needs. The caller waits until it returns.
-                Invoke(cb, {n, CStr(value)})
+                Invoke(cb, {n, value})
             End If
         Next
     End Sub
