@@ -195,41 +195,40 @@ Public Class ControllerConfig
     Private Sub loadSettings()
         Try
             Dim y As Integer = 0
-            Dim buttonIndex As Integer = 0
-            Dim label As New Label
+            Dim group As Integer = 0
 
             ' Each entry is 22 px below the last: a 20 px label plus a 2 px gap. Labels and
             ' editors are added in the same order so their indexes stay aligned.
-            makeLabel(buttonIndex, l.word("General"), y)
-            Dim gen As Object = New gGeneral(l)
-            setArr.Add(gen)
-            Pan_set.Controls.Add(gen)
+            makeLabel(group, l.word("General"), y)
+            Dim general As Object = New gGeneral(l)
+            setArr.Add(general)
+            Pan_set.Controls.Add(general)
             y = y + 22
-            buttonIndex = buttonIndex + 1
-            makeLabel(buttonIndex, l.word("Temperature"), y)
-            Dim tmp As Object = New gValue("Temperature", l)
-            setArr.Add(tmp)
-            Pan_set.Controls.Add(tmp)
+            group = group + 1
+            makeLabel(group, l.word("Temperature"), y)
+            Dim temperature As Object = New gValue("Temperature", l)
+            setArr.Add(temperature)
+            Pan_set.Controls.Add(temperature)
             y = y + 22
-            buttonIndex = buttonIndex + 1
-            makeLabel(buttonIndex, l.word("Light"), y)
-            Dim lig As Object = New gValue("Light", l)
-            setArr.Add(lig)
-            Pan_set.Controls.Add(lig)
+            group = group + 1
+            makeLabel(group, l.word("Light"), y)
+            Dim light As Object = New gValue("Light", l)
+            setArr.Add(light)
+            Pan_set.Controls.Add(light)
             y = y + 22
-            buttonIndex = buttonIndex + 1
-            makeLabel(buttonIndex, l.word("Wind"), y)
-            Dim win As Object = New gValue("Wind", l)
-            setArr.Add(win)
-            Pan_set.Controls.Add(win)
+            group = group + 1
+            makeLabel(group, l.word("Wind"), y)
+            Dim wind As Object = New gValue("Wind", l)
+            setArr.Add(wind)
+            Pan_set.Controls.Add(wind)
             y = y + 22
-            buttonIndex = buttonIndex + 1
-            makeLabel(buttonIndex, l.word("Rain"), y)
-            Dim rai As Object = New gValue("Rain", l)
-            setArr.Add(rai)
-            Pan_set.Controls.Add(rai)
+            group = group + 1
+            makeLabel(group, l.word("Rain"), y)
+            Dim rain As Object = New gValue("Rain", l)
+            setArr.Add(rain)
+            Pan_set.Controls.Add(rain)
             y = y + 22
-            buttonIndex = buttonIndex + 1
+            group = group + 1
             ' MID from character 7 strips "Button" so the sort is numeric, putting Button10 after
             ' Button9.
             Dim rows As ArrayList = sql.getTable("SELECT ObjectName FROM Controller_object WHERE ObjectName LIKE 'Button%' ORDER BY CINT(MID(ObjectName, 7)) ASC")
@@ -242,14 +241,14 @@ Public Class ControllerConfig
                 If (setArr.Count < (restriction + 5)) Then
                     ' Above 10 buttons, labels show page and position, 10 buttons to a page.
                     If (restriction > 10) Then
-                        makeLabel(buttonIndex, l.word("Page") & " " & page & ", " & l.word("Button") & " " & knap, y)
+                        makeLabel(group, l.word("Page") & " " & page & ", " & l.word("Button") & " " & knap, y)
                     Else
-                        makeLabel(buttonIndex, l.word("Button") & " " & row(0).Replace("Button", ""), y)
+                        makeLabel(group, l.word("Button") & " " & row(0).Replace("Button", ""), y)
                     End If
 
-                    Dim avanceret As Object = New gButton(row(0), l)
-                    setArr.Add(avanceret)
-                    Pan_set.Controls.Add(avanceret)
+                    Dim buttonSet As Object = New gButton(row(0), l)
+                    setArr.Add(buttonSet)
+                    Pan_set.Controls.Add(buttonSet)
 
                     If (knap = 10) Then
                         page = page + 1
@@ -259,16 +258,15 @@ Public Class ControllerConfig
                     End If
 
                     y = y + 22
-                    buttonIndex = buttonIndex + 1
+                    group = group + 1
                 End If
             Next
 
-            label = Nothing
-            gen = Nothing
-            tmp = Nothing
-            lig = Nothing
-            win = Nothing
-            rai = Nothing
+            general = Nothing
+            temperature = Nothing
+            light = Nothing
+            wind = Nothing
+            rain = Nothing
 
             If (setArr.Count > 16) Then 'viser scroll-funktion over 15 grupper (16 elementer i array, inkl. Controller)
                 P_scroll.Visible = True
