@@ -18,19 +18,19 @@ Public Class gGeneral
     End Sub
 
     Public Function getSQLUpdate() As String
-        Dim sQString As String = "UPDATE Tab SET "
+        Dim sql As String = "UPDATE Tab SET "
         If P_0a.Checked Then
-            sQString &= "Enabled='True', "
+            sql &= "Enabled='True', "
         Else
-            sQString &= "Enabled='False', "
+            sql &= "Enabled='False', "
         End If
         ' Single quotes are doubled so a title such as O'Neil is stored as O''Neil inside the
         ' string literal.
-        sQString &= "Titel='" & Replace(P_1.Text, "'", "''") & "', "
-        sQString &= "TabInAutoRotate='False' "
-        sQString &= " WHERE TabName='Controller'"
+        sql &= "Titel='" & Replace(P_1.Text, "'", "''") & "', "
+        sql &= "TabInAutoRotate='False' "
+        sql &= " WHERE TabName='Controller'"
 
-        Return sQString
+        Return sql
     End Function
 
     Public Sub showMe(ByVal para() As String)
