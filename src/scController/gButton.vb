@@ -8,7 +8,7 @@ Public Class gButton
     Private objName As String
     Private func As String() = {"No function", "Switch", "Dimming", "Shutter", "Scene", "Value", "RGB control"}
     Private funcRef As String() = {"No function", "Switch", "Dimming", "Shutter", "Scene", "Value", "RGB control"}
-    Private f1_2 As String() = {"On", "Off", "Toggle"}
+    Private switchOperations As String() = {"On", "Off", "Toggle"}
     Private adrArr As String() = {"Address input", "Cancel"}
     Private currentF As String = "No function"
 
@@ -35,9 +35,9 @@ Public Class gButton
             L_f1_2.Text = l.word("Switch") & " " & l.word("address") & " (1 bit)"
             L_f1_3.Text = l.word("Switching operation")
 
-            f1_2(0) = l.word("On")
-            f1_2(1) = l.word("Off")
-            f1_2(2) = l.word("Toggle")
+            switchOperations(0) = l.word("On")
+            switchOperations(1) = l.word("Off")
+            switchOperations(2) = l.word("Toggle")
 
             L_f2_2.Text = L_f1_2.Text
             L_f2_3.Text = l.word("Dimming") & " " & l.word("address") & " (4 bit)"
@@ -67,7 +67,7 @@ Public Class gButton
 
         P_0.Items.AddRange(func)
         P_0.SelectedIndex = 0
-        P_f1_3.Items.AddRange(f1_2)
+        P_f1_3.Items.AddRange(switchOperations)
         P_f1_3.SelectedIndex = 0
         P_f5_3.SelectedIndex = 0
 
@@ -108,7 +108,7 @@ Public Class gButton
             Case "Switch"
                 ' Parameter2 stores the operation text as displayed, so it is translated when the
                 ' panel language is not English.
-                s &= "Parameter1='" & sqlText(P_f1_2.Text) & "', Parameter2='" & sqlText(f1_2(P_f1_3.SelectedIndex)) & "', Parameter3=''"
+                s &= "Parameter1='" & sqlText(P_f1_2.Text) & "', Parameter2='" & sqlText(switchOperations(P_f1_3.SelectedIndex)) & "', Parameter3=''"
 
 
             Case "Dimming"
