@@ -179,8 +179,8 @@ Public Class LoggerConfig
 #Region "Load settings"
     Private Sub loadSettings()
         Try
-            Dim nr As Integer = 0
-            Dim gNr As Integer = 0
+            Dim y As Integer = 0
+            Dim group As Integer = 0
 
             ' MID from position 10 skips "DataPoint" and sorts by the number.
             Dim rows As ArrayList = sql.getTable("SELECT ObjectName FROM Logger_object WHERE ObjectName LIKE 'DataPoint%' ORDER BY CINT(MID(ObjectName, 10)) ASC")
@@ -188,14 +188,14 @@ Public Class LoggerConfig
             For Each row As String() In rows
                 ' Caps the list at "restriction" data points and skips any rows beyond it.
                 If setArr.Count < restriction Then
-                    Call makeLabel(gNr, l.word("DataPoint") & " " & row(0).Replace("DataPoint", ""), nr)
+                    Call makeLabel(group, l.word("DataPoint") & " " & row(0).Replace("DataPoint", ""), y)
 
                     Dim setX As New gLogValue(row(0), l)
                     setArr.Add(setX)
                     Pan_set.Controls.Add(setX)
 
-                    nr = nr + 22
-                    gNr = gNr + 1
+                    y = y + 22
+                    group = group + 1
                 End If
             Next
 

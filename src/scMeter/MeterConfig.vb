@@ -190,19 +190,19 @@ Public Class MeterConfig
     Private Sub loadSettings()
         Try
 
-            Dim nr As Integer = 0
-            Dim gNr As Integer = 0
+            Dim y As Integer = 0
+            Dim group As Integer = 0
 
             '1. Group menu - add labels
-            Call makeLabel(gNr, l.word("General"), nr)
+            Call makeLabel(group, l.word("General"), y)
 
             Dim s1 As New gGeneral(l)
             setArr.Add(s1)
             Pan_set.Controls.Add(s1)
 
 
-            nr = nr + 22
-            gNr = gNr + 1
+            y = y + 22
+            group = group + 1
 
 
             ' MID from position 6 skips "Meter" and sorts by the number, so Meter10 comes after
@@ -214,15 +214,15 @@ Public Class MeterConfig
                 ' setArr holds the general group plus one entry per meter, so this caps the list
                 ' at "restriction" meters and skips any rows beyond it.
                 If setArr.Count < restriction + 1 Then
-                    Call makeLabel(gNr, l.word("Meter") & " " & row(0).Replace("Meter", ""), nr)
+                    Call makeLabel(group, l.word("Meter") & " " & row(0).Replace("Meter", ""), y)
 
                     Dim setX As New gMeter(row(0), l)
                     setArr.Add(setX)
                     Pan_set.Controls.Add(setX)
 
 
-                    nr = nr + 22
-                    gNr = gNr + 1
+                    y = y + 22
+                    group = group + 1
                 End If
             Next
             s1 = Nothing
