@@ -33,15 +33,15 @@ Public Class gValue
     End Sub
 
     Public Function getSQLUpdate() As String
-        Dim sQString As String = "UPDATE Controller_object SET "
+        Dim sql As String = "UPDATE Controller_object SET "
         If P_0a.Checked Then
-            sQString &= "Function='Enabled', "
+            sql &= "Function='Enabled', "
         Else
-            sQString &= "Function='Disabled', "
+            sql &= "Function='Disabled', "
         End If
-        sQString &= "Parameter1='" & Replace(P_1.Text, "'", "''") & "' "
-        sQString &= " WHERE ObjectName='" & Replace(objName, "'", "''") & "'"
-        Return sQString
+        sql &= "Parameter1='" & Replace(P_1.Text, "'", "''") & "' "
+        sql &= " WHERE ObjectName='" & Replace(objName, "'", "''") & "'"
+        Return sql
     End Function
 
     Public Sub showMe(ByVal para() As String)
