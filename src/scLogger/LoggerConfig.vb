@@ -50,9 +50,9 @@ Public Class LoggerConfig
     Private Sub checkRestriction()
         Dim loggerInfo As New LoggerInfo
         restriction = loggerInfo.getRestriction
-        Dim rows As String() = sql.getRow("SELECT COUNT(ObjectName) AS ant FROM Logger_object")
+        Dim row As String() = sql.getRow("SELECT COUNT(ObjectName) AS ant FROM Logger_object")
 
-        Dim nr As Integer = rows(0)
+        Dim nr As Integer = row(0)
         If restriction > nr Then
             For n As Integer = nr + 1 To restriction
                 sql.addRow("INSERT INTO Logger_object (ObjectName, Enable, LogName, Address, DPT, Unit) VALUES ('DataPoint" & n & "', 'False', '', '', '1.001', '')")

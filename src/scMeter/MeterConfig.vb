@@ -47,9 +47,9 @@ Public Class MeterConfig
     Private Sub checkRestriction()
         Dim meterInfo As New MeterInfo
         restriction = meterInfo.getRestriction
-        Dim rows As String() = sql.getRow("SELECT COUNT(ObjectName) AS ant FROM Meter_object")
+        Dim row As String() = sql.getRow("SELECT COUNT(ObjectName) AS ant FROM Meter_object")
 
-        Dim nr As Integer = rows(0)
+        Dim nr As Integer = row(0)
         ' New rows continue numbering from the row count, e.g. 3 rows and a limit of 5 adds Meter4
         ' and Meter5. This matches only if existing names run Meter1..MeterN.
         If restriction > nr Then
